@@ -119,7 +119,7 @@ Partial Public Class form_wizard
 
 
     'DESCRIZIONI
-    Private Sub CB_UNITA_CONFIGURAZIONE_TEXT_Changed()
+    Private Sub CB_UNITA_CONFIGURAZIONE_TEXT_Changed() Handles CB_UNITA_CONFIGURAZIONE.TextChanged
         Try
             Dim UNITA As String = Me.CB_UNITA_CONFIGURAZIONE.Text
             ' This exit runs before Substring, which would throw on empty text. Text "e: Dati"
@@ -142,7 +142,7 @@ Partial Public Class form_wizard
             LOG(ex)
         End Try
     End Sub
-    Private Sub CB_UNITA_BACKUP_TEXT_Changed()
+    Private Sub CB_UNITA_BACKUP_TEXT_Changed() Handles CB_UNITA_BACKUP.TextChanged
         Try
             ' Only Case Else exists, so this always runs. It uses the whole combo text, not just
             ' its first character.

@@ -96,4 +96,33 @@ Partial Public Class form_wizard
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' Scrive un evento in cima a PATH_LOG, solo se il file esiste, come LOG di Form1.
+    ''' </summary>
+    Public Sub SCRIVI(ByVal testo As Object)
+        If Not IO.File.Exists(PATH_LOG) Then Exit Sub
+        Dim vecchio As String = IO.File.ReadAllText(PATH_LOG)
+        IO.File.WriteAllText(PATH_LOG, "DATA : " & Now.ToString & vbCrLf & "LOG : " & testo.ToString & vbCrLf & New String("-"c, 95) & vbCrLf & vecchio & vbCrLf)
+    End Sub
+    Public Sub RUN_STARTUP()
+        Try
+            Using chiave = My.Computer.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+                chiave.SetValue("EasyBackup", """" & Application.ExecutablePath & """")
+            End Using
+        Catch ex As Exception
+            LOG(ex)
+        End Try
+    End Sub
+    Public Sub CREA_SHORTCUT()
+        Try
+            Dim collegamento As String = IO.Path.Combine(GetFolderPath(SpecialFolder.DesktopDirectory), "EasyBackup.url")
+            IO.File.WriteAllLines(collegamento, {"[InternetShortcut]", "URL=file:///" & Application.ExecutablePath.Replace("\", "/"), "IconIndex=0", "IconFile=" & Application.ExecutablePath})
+        Catch ex As Exception
+            LOG(ex)
+        End Try
+    End Sub
+    Public Sub NUOVO_HD()
+        Impostazioni.NUOVOHD = CH_NUOVOHD.Checked
+    End Sub
+
 End Class
