@@ -984,7 +984,7 @@ en:
     Public Sub Broadcast(ByVal message As String)
         Try
             System.Threading.Thread.Sleep(1000)
-            Dim acceptbroad As String = "255.255.255.255"
+            Dim acceptbroad As String = ENCRYPT.Impostazioni.BROADCAST
             Dim udp As New UdpClient(acceptbroad, 12346)
             Dim bytes() As Byte
             udp.EnableBroadcast = True
@@ -1237,7 +1237,7 @@ en:
 
             smtp.Credentials = New System.Net.NetworkCredential("avvisi@mail.example", "<SMTP_PASSWORD>")
             smtp.Port = 587
-            smtp.Host = "smtp.gmail.com"
+            smtp.Host = ENCRYPT.Impostazioni.SMTP
             smtp.EnableSsl = True
             smtp.Send(mail)
 

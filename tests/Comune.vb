@@ -75,7 +75,8 @@ Public MustInherit Class Comune
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(TUTTI(x)))
     End Function
     Protected Shared Function CTRL(Of T)(f As Object, nome As String) As T
-        Return CType(f.GetType.GetField("_" & nome, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(f), T)
+        Dim p As PropertyInfo = f.GetType.GetProperty(nome, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public)
+        Return CType(If(p IsNot Nothing, p.GetValue(f), CAMPO(f, nome)), T)
     End Function
     Protected Shared Function CHIAMA(oggetto As Object, metodo As String, ParamArray args() As Object) As Object
         Return oggetto.GetType.GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(oggetto, args)
@@ -95,6 +96,13 @@ Public MustInherit Class Comune
         End While
         Return condizione()
     End Function
+    ''' <summary>
+    ''' Chiude il gestore dei backup e attende che i suoi lavori in background finiscano.
+    ''' </summary>
+    Protected Shared Sub CHIUDI_GESTORE(f As Form1)
+        f.Close()
+        ATTENDI(Function() Not (f.BGW_FIND.IsBusy OrElse f.BGW_BACKUP.IsBusy OrElse f.BGW_CRYPT.IsBusy OrElse f.BGW_PING.IsBusy), 10)
+    End Sub
     Protected Function LOG_TESTO() As String
         Dim p As String = Path.Combine(DIR, "easyback.log")
         Return If(File.Exists(p), File.ReadAllText(p), "")

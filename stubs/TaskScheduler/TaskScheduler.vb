@@ -14,12 +14,15 @@ Namespace Edanmo.TaskScheduler
             If Not name.EndsWith(".job", StringComparison.OrdinalIgnoreCase) Then name &= ".job"
             Return Path.Combine(CARTELLA, name)
         End Function
-        Private Function NOMI() As String()
-            If Not Directory.Exists(CARTELLA) Then Return New String() {}
-            Dim files() As String = Directory.GetFiles(CARTELLA, "*.job")
-            Array.Sort(files, StringComparer.OrdinalIgnoreCase)
-            Return files
-        End Function
+        ''' <summary>
+        ''' The tasks as they were when the collection was made: removing one keeps the indexes.
+        ''' </summary>
+        Private ReadOnly NOMI As String() = New String() {}
+        Public Sub New()
+            If Not Directory.Exists(CARTELLA) Then Exit Sub
+            NOMI = Directory.GetFiles(CARTELLA, "*.job")
+            Array.Sort(NOMI, StringComparer.OrdinalIgnoreCase)
+        End Sub
 
         Public ReadOnly Property Count As Integer
             Get
@@ -66,7 +69,7 @@ Namespace Edanmo.TaskScheduler
         Public ReadOnly Triggers As New TriggerCollection
 
         Friend Sub New(ByVal percorso As String)
-            PERCORSO = percorso
+            Me.PERCORSO = percorso
         End Sub
         Public ReadOnly Property Name As String
             Get
