@@ -107,6 +107,7 @@ Public Class Form1
         Try
             If Not ENCRYPT.gestione_password() Then
                 Me.Close()
+                Exit Sub
             End If
             FIND_EASYBACKUP()
             BGW_PING.RunWorkerAsync()
@@ -952,6 +953,12 @@ Public Class Form1
         End While
     End Sub
     ''' <summary>
+    ''' When the configured IP answers, the ping worker ends and the procedure runs.
+    ''' </summary>
+    Private Sub BGW_PING_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles BGW_PING.RunWorkerCompleted
+        If Not e.Cancelled AndAlso Not sender.CancellationPending Then PROCEDURA()
+    End Sub
+    ''' <summary>
     ''' Handles one task file per pass. The first file in DIR_TAS is read, queued through ADD_BACKUP
     ''' and deleted whether it was accepted, rejected or unreadable, so it is never picked up twice.
     ''' On success with et.delete, the scheduled task of the same name is removed too.
@@ -1429,7 +1436,7 @@ Public Class Form1
             LOG(ex)
         End Try
     End Sub
-    Private Sub LIST_TASK_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub LIST_TASK_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LIST_TASK.MouseDoubleClick
         Task_proprieta()
     End Sub
     ''' <summary>

@@ -34,6 +34,8 @@ Public MustInherit Class Comune
     Public Sub Dispose() Implements IDisposable.Dispose
         OROLOGIO.Stop()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If TypeOf f Is Form1 Then CHIUDI_GESTORE(CType(f, Form1))
+            If TypeOf f Is Form_default Then CType(f, Form_default).CHIUDI = True
             f.Dispose()
         Next
     End Sub
@@ -69,7 +71,9 @@ Public MustInherit Class Comune
         If aperta Is Nothing OrElse aperta.Tag Is "risposta" Then Exit Sub
         aperta.Tag = "risposta"
         VISTE.Add(aperta.Text & ":" & String.Join("|", TUTTI(aperta).OfType(Of Label).Select(Function(l) l.Text)))
-        If RISPOSTE.Count > 0 Then RISPOSTE.Dequeue()(aperta) Else aperta.Close()
+        'la risposta gira fuori dal Tick, così una finestra modale che apre riceve la sua
+        Dim risposta As Action(Of Form) = If(RISPOSTE.Count > 0, RISPOSTE.Dequeue(), Sub(x) x.Close())
+        aperta.BeginInvoke(risposta, aperta)
     End Sub
     Protected Shared Function TUTTI(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(TUTTI(x)))

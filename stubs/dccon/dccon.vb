@@ -14,6 +14,26 @@ Module dccon
     Private Const LETTERA = 0, TIPO = 1, CAPACITA = 2, ETICHETTA = 3, PERCENTUALE = 4, PASSWORD = 5, CHIAVE = 6, MONTATO = 7, SISTEMA = 8, PARTIZIONE = 9
 
     Function Main(ByVal args() As String) As Integer
+        Using BLOCCO()
+            Return ESEGUI(args)
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' One command at a time: the table is read and written under an exclusive lock file.
+    ''' </summary>
+    Private Function BLOCCO() As FileStream
+        For tentativo As Integer = 1 To 200
+            Try
+                Return New FileStream(TABELLA & ".lock", FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Catch ex As IOException
+                Threading.Thread.Sleep(25)
+            End Try
+        Next
+        Throw New IOException("volume table locked")
+    End Function
+
+    Private Function ESEGUI(ByVal args() As String) As Integer
         Try
             If args.Length = 0 Then Return ERRORE("no command")
             Dim volumi As List(Of String()) = LEGGI()
