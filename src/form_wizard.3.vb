@@ -557,10 +557,10 @@ Partial Public Class form_wizard
                 alfabeto.Add("z")
             End If
 
-            ' FindIndex is case-sensitive and returns -1 for a value not in the list, so the
-            ' letter checked is then "a". "d" is followed by "e". "z" has no next letter and
-            ' returns False.
-            Dim INDEX As Integer = alfabeto.FindIndex(Function(z) z = LETTERA)
+            ' The letter is looked up in lower case, since the drive lists hold upper-case
+            ' letters. A value not in the list gives -1, so the letter checked is then "a". "d" is
+            ' followed by "e". "z" has no next letter and returns False.
+            Dim INDEX As Integer = alfabeto.FindIndex(Function(z) z = LETTERA.ToLower)
             If INDEX < alfabeto.Count - 1 Then
                 Dim NEXT_LETTERA As String = alfabeto(INDEX + 1)
                 If NEXT_LETTERA = PROSSIMA.ToLower Then
@@ -609,7 +609,7 @@ Partial Public Class form_wizard
                 alfabeto.Add("z")
             End If
 
-            Dim INDEX As Integer = alfabeto.FindIndex(Function(z) z = LETTERA)
+            Dim INDEX As Integer = alfabeto.FindIndex(Function(z) z = LETTERA.ToLower)
             If INDEX < alfabeto.Count - 1 Then
                 Dim NEXT_LETTERA As String = alfabeto(INDEX + 1)
                 ' Returns the next letter in upper case, for example "d" gives "E". "z" gives "".
@@ -656,7 +656,7 @@ Partial Public Class form_wizard
                 alfabeto.Add("z")
             End If
 
-            Dim INDEX As Integer = alfabeto.FindIndex(Function(z) z = LETTERA)
+            Dim INDEX As Integer = alfabeto.FindIndex(Function(z) z = LETTERA.ToLower)
             If INDEX < alfabeto.Count - 1 Then
                 Dim NEXT_LETTERA As String = alfabeto(INDEX + 1)
                 ' Rows.Contains searches the table's primary key and throws when none is defined.

@@ -6,6 +6,16 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
+''' Il programma nella barra senza l'evento Load: gli argomenti dell'host dei test andrebbero a
+''' gino, che li rifiuta. I test cominciano dietro quel controllo, da FORM_SHOWN.
+''' </summary>
+Public Class VASSOIO
+    Inherits Form_default
+    Protected Overrides Sub OnLoad(e As EventArgs)
+    End Sub
+End Class
+
+''' <summary>
 ''' Lo stato di ogni test: la cartella del programma ripulita, i volumi simulati del driver, le
 ''' impostazioni lette di nuovo e le finestre modali a cui rispondere.
 ''' </summary>
@@ -18,6 +28,9 @@ Public MustInherit Class Comune
 
     Protected Sub New()
         Environment.SetEnvironmentVariable("PATH", DIR & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        'Robocopy dove il controllo d'avvio lo cerca (sotto Mono, con MONO_IOMAP, /Robocopy.exe)
+        Dim x86 As String = Environment.GetFolderPath(Environment.SpecialFolder.SystemX86) & "\Robocopy.exe"
+        If Not File.Exists(x86) Then File.Copy(Path.Combine(DIR, "Robocopy.exe"), x86)
         For Each f As String In {"impostazioni.ini", "volumi.txt", "configurazione.ini", "backup.ini", "easyback.log", "backup.log", "portatile.key"}
             File.Delete(Path.Combine(DIR, f))
         Next
@@ -83,10 +96,18 @@ Public MustInherit Class Comune
         Return CType(If(p IsNot Nothing, p.GetValue(f), CAMPO(f, nome)), T)
     End Function
     Protected Shared Function CHIAMA(oggetto As Object, metodo As String, ParamArray args() As Object) As Object
-        Return oggetto.GetType.GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(oggetto, args)
+        Dim tipo As Type = oggetto.GetType
+        While tipo.GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public) Is Nothing
+            tipo = tipo.BaseType
+        End While
+        Return tipo.GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(oggetto, args)
     End Function
     Protected Shared Function CAMPO(oggetto As Object, nome As String) As Object
-        Return oggetto.GetType.GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(oggetto)
+        Dim tipo As Type = oggetto.GetType
+        While tipo.GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public) Is Nothing
+            tipo = tipo.BaseType
+        End While
+        Return tipo.GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(oggetto)
     End Function
     ''' <summary>
     ''' Fa girare i messaggi finché la condizione vale o passano i secondi.
@@ -107,6 +128,12 @@ Public MustInherit Class Comune
         f.Close()
         ATTENDI(Function() Not (f.BGW_FIND.IsBusy OrElse f.BGW_BACKUP.IsBusy OrElse f.BGW_CRYPT.IsBusy OrElse f.BGW_PING.IsBusy), 10)
     End Sub
+    Protected Function AVVIA() As Form_default
+        Dim f As New VASSOIO
+        f.Show()
+        CHIAMA(f, "FORM_SHOWN")
+        Return f
+    End Function
     Protected Function LOG_TESTO() As String
         Dim p As String = Path.Combine(DIR, "easyback.log")
         Return If(File.Exists(p), File.ReadAllText(p), "")

@@ -9,14 +9,6 @@ Imports Xunit
 Public Class TestAvvio
     Inherits Comune
 
-    ''' <summary>
-    ''' Il percorso di Load senza argomenti: gli argomenti dell'host dei test vanno a gino, che li rifiuta.
-    ''' </summary>
-    Private Function AVVIA() As Form_default
-        Dim f As New Form_default
-        CHIAMA(f, "FORM_SHOWN")
-        Return f
-    End Function
 
     <Fact>
     Public Sub Avvio_chiede_la_password_scrive_la_versione_e_chiude_salvando()
