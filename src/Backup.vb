@@ -155,31 +155,6 @@ Public Class Backup
                                 TX_ERRORE.Text = "Seleziona un giorno della settimana"
                             End If
 
-                            Select Case (CB_MESE.SelectedIndex - 1)
-
-                                Case 12
-                                    tr_task.Month = Trigger.Months.All
-                                    If CB_MESE.Text <> "" Then
-                                        tr_task.Day = to_day(CB_MESE.Text, 31)
-                                    Else
-                                        TX_ERRORE.Text = "Seleziona un giorno"
-                                    End If
-                                Case 0 To 11
-                                    If CL_MESE.CheckedItems.Count > 0 Then
-                                        tr_task.Month = to_day(CL_MESE.Items.IndexOf(CL_MESE.CheckedItems(0)) + 1, 12)
-                                    Else
-                                        TX_ERRORE.Text = "Seleziona un mese"
-                                    End If
-
-                                    If CB_MESE.Text <> "" Then
-                                        tr_task.Day = to_day(CB_MESE.Text, 31)
-                                    Else
-                                        TX_ERRORE.Text = "Seleziona un giorno"
-                                    End If
-
-                                Case Else
-                                    TX_ERRORE.Text = "Seleziona un mese"
-                            End Select
                             tr_task.EndDay = task_easyback.data.AddYears(99)
 
                         Case Else

@@ -150,10 +150,10 @@ Public Class EasybackupDll
             form.IMP = Impostazioni
             form.ShowDialog()
             If form.password = "" Then Return False
-            If form.password = Impostazioni.PWD_BACKUP Then Return True
-            Impostazioni.TENTATIVI += 1
+            'una password giusta azzera i tentativi falliti di fila
+            Impostazioni.TENTATIVI = If(form.password = Impostazioni.PWD_BACKUP, 0, Impostazioni.TENTATIVI + 1)
             Impostazioni.SAVE()
-            Return False
+            Return Impostazioni.TENTATIVI = 0
         Catch ex As Exception
             ErroreDLL = ex.Message
             Return False
@@ -398,6 +398,8 @@ Public Class Partizione
         Return True
     End Function
     Public Function Crypta(ByVal lettera As String, ByVal bonifica As String) As Boolean
+        'il volume portatile e il suo file chiave vanno insieme: la chiave nasce con la prima criptazione
+        If TIPO = "P" AndAlso Not File.Exists(EasybackupDll.PATH_KEY_P) Then EasybackupDll.Nuova_Key_P(EasybackupDll.Impostazioni.ADMIN_USER, EasybackupDll.Impostazioni.ADMIN_PASSWORD, EasybackupDll.Impostazioni.DOMINIO)
         If Not ESEGUI("-encrypt " & lettera.Substring(0, 1) & ":" & CREDENZIALI("-p") & " -wipe """ & bonifica & """") Then Return False
         _Unita = lettera.Substring(0, 1)
         Montata = True

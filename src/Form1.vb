@@ -702,13 +702,12 @@ Public Class Form1
         Me.Close()
     End Sub
     ''' <summary>
-    ''' The queue is replaced before cancelling so the worker finds nothing left. Every process
-    ''' named Robocopy is killed, including ones this program did not start.
+    ''' The queue is replaced so the worker finds nothing left and goes on with the backups queued
+    ''' after. Every process named Robocopy is killed, including ones this program did not start.
     ''' </summary>
     Private Sub BTN_STOP_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BTN_STOP.Click
         Try
             LIST_BACKUP = New List(Of BackupCLASS)
-            BGW_BACKUP.CancelAsync()
             Application.DoEvents()
             Dim RobocopyProcesses As Process() = Process.GetProcessesByName("Robocopy")
             For Each RobocopyProcess As Process In RobocopyProcesses
@@ -1004,8 +1003,9 @@ Public Class Form1
         End While
     End Sub
     ''' <summary>
-    ''' Jobs run from the last added to the first. Going backwards lets RemoveAt(index) drop the
-    ''' finished job without shifting the ones still to visit.
+    ''' Jobs run from the last added to the first. Going backwards lets Remove drop the finished
+    ''' job without shifting the ones still to visit; after Stop has replaced the queue, it leaves
+    ''' the jobs queued since then in place.
     ''' </summary>
     Private Sub BGW_BACKUP_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles BGW_BACKUP.DoWork
         While (True)
@@ -1070,7 +1070,7 @@ Public Class Form1
                             If OggettoBackup.TIPO Then
                                 ENCRYPT.Partizione_Configurazione.Smonta(False)
                             End If
-                            LIST_BACKUP.RemoveAt(index)
+                            LIST_BACKUP.Remove(OggettoBackup)
                         Catch ex As Exception
                             LOG(ex)
                         End Try

@@ -416,6 +416,7 @@ Partial Public Class form_wizard
                             Partizione_Portable.Crypta(DATA.Unita, DATA.Bonifica)
                             AVANZAMENTO(DATA.Unita)
                             CHANGE_LABEL(DATA.Unita, "Unità di Removibile")
+                            Partizione_Portable.Unita = DATA.Unita
                             ' An empty marker file is created when missing. Dispose closes the
                             ' handle right away, before Smonta dismounts the volume.
                             Dim FILE_BAT As String = DATA.Unita & ":\" & PATH_BAT

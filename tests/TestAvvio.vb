@@ -43,6 +43,12 @@ Public Class TestAvvio
     Public Sub Password_giusta_sbagliata_e_annullata()
         File.AppendAllLines(EasybackupDll.PATH_IMPOSTAZIONI, {"PWD_BACKUP=segreta", "TENTATIVI=1"})
         Dim dll As New EasybackupDll
+        PASSWORD("sbagliata")
+        Assert.False(dll.gestione_password)
+        Assert.Contains("TENTATIVI=2", File.ReadAllText(EasybackupDll.PATH_IMPOSTAZIONI))
+        PASSWORD("")
+        Assert.False(dll.gestione_password)
+        Assert.Equal(2, EasybackupDll.Impostazioni.TENTATIVI)
         Dim colore As Drawing.Color
         RISPONDI(Sub(f)
                      colore = f.BackColor
@@ -50,13 +56,8 @@ Public Class TestAvvio
                      CTRL(Of Button)(f, "BTN_OK").PerformClick()
                  End Sub)
         Assert.True(dll.gestione_password)
-        Assert.Equal(Drawing.Color.Orange, colore)
-        PASSWORD("sbagliata")
-        Assert.False(dll.gestione_password)
-        Assert.Contains("TENTATIVI=2", File.ReadAllText(EasybackupDll.PATH_IMPOSTAZIONI))
-        PASSWORD("")
-        Assert.False(dll.gestione_password)
-        Assert.Equal(2, EasybackupDll.Impostazioni.TENTATIVI)
+        Assert.Equal(Drawing.Color.Red, colore)
+        Assert.Contains("TENTATIVI=0", File.ReadAllText(EasybackupDll.PATH_IMPOSTAZIONI))
         dll.Password_inserita = True
         Assert.True(dll.gestione_password)
     End Sub

@@ -74,12 +74,12 @@ Public Class TestBackup
         Assert.Equal(2, b.WeekNumber(New Date(2026, 12, 8)))
         NUOVO_BACKUP("Mese", CARTELLA("s"), CARTELLA("d"), "RB_MENSILE", Sub(m)
                                                                               m.CL_MESE.SetItemChecked(2, True)
-                                                                              m.CB_MESE.SelectedIndex = 4
+                                                                              m.CB_MESE.SelectedIndex = 13
                                                                           End Sub)
         Dim tr As Trigger = TASKS.Item("Mese").Triggers(0)
         Assert.Equal(Trigger.Types.Monthly, tr.TriggerType)
         Assert.Equal(4, CInt(tr.Month))
-        Assert.Equal(16, tr.Day)
+        Assert.Equal(8192, tr.Day)
         Assert.StartsWith("At ", tr.Text)
     End Sub
 
@@ -123,6 +123,12 @@ Public Class TestBackup
         Assert.Contains("Files : 3 copied", File.ReadAllText(EasybackupDll.PATH_BKP))
         Assert.True(ATTENDI(Function() TASKS.Count = 0))
         Assert.Empty(Directory.GetFiles(EasybackupDll.DIR_TAS))
+        'dopo lo Stop il gestore copia ancora i backup che arrivano
+        f.BTN_STOP.PerformClick()
+        Dim altra As String = CARTELLA("altra")
+        NUOVO_BACKUP("Dopo", sorgente, altra, "RB_UNICO")
+        TASKS.Item("Dopo").Run()
+        Assert.True(ATTENDI(Function() File.Exists(Path.Combine(altra, "dati", "uno.txt"))))
         CHIUDI_GESTORE(f)
     End Sub
 

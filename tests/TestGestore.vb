@@ -50,6 +50,7 @@ Public Class TestGestore
         Dim chiuso As New Form1
         chiuso.Show()
         Assert.True(ATTENDI(Function() chiuso.IsDisposed))
+        Assert.Equal(1, EasybackupDll.Impostazioni.TENTATIVI)
         CHIUDI_GESTORE(chiuso)
         VOLUME("F", "Fixed", "", 100, "configurazione")
         Dim f As Form1 = APRI()
@@ -61,7 +62,6 @@ Public Class TestGestore
         Assert.Equal("F", f.LBL_CONFIGURAZIONE_STATO.Text)
         Assert.Equal(Drawing.Color.Green, f.LBL_CONFIGURAZIONE_STATO.BackColor)
         Assert.Equal(Drawing.Color.Red, f.LBL_PORTABLE_STATO.BackColor)
-        Assert.Equal(1, EasybackupDll.Impostazioni.TENTATIVI)
         CHIUDI_GESTORE(f)
     End Sub
 

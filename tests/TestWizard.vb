@@ -106,6 +106,28 @@ Public Class TestWizard
     End Sub
 
     <Fact>
+    Public Sub Esegui_cripta_la_removibile_con_una_chiave_nuova_e_la_registra()
+        VOLUME("G", "Removable", "", 0, "", montato:="yes")
+        EasyUSB.PATH_INI = Path.Combine(Path.GetTempPath, "easyback_usbdlm.ini")
+        File.Delete(EasyUSB.PATH_INI)
+        Dim w As form_wizard = APRI()
+        w.CH_REMOVIBILE.Checked = True
+        w.CB_UNITA_REMOVIBILE.DataSource = Nothing
+        w.CB_UNITA_REMOVIBILE.Items.Add("G")
+        w.CB_UNITA_REMOVIBILE.SelectedIndex = 0
+        w.CB_BONIFICA_REMOVIBILE.SelectedIndex = 0
+        CHIAMA(w, "BTN_ESEGUI_Click", w, EventArgs.Empty)
+        Assert.True(ATTENDI(Function() w.LB_ERRORI.Text = "Criptazione completata", 60))
+        Assert.Equal("100", CAMPO_VOLUME("G", 4))
+        Using sha As Security.Cryptography.SHA256 = Security.Cryptography.SHA256.Create
+            Assert.Equal(BitConverter.ToString(sha.ComputeHash(File.ReadAllBytes(EasybackupDll.PATH_KEY_P))).Replace("-", ""), CAMPO_VOLUME("G", 6))
+        End Using
+        Assert.Contains("UNITA_REMOVIBILE=g", File.ReadAllText(EasybackupDll.PATH_IMPOSTAZIONI))
+        Assert.Contains("[DriveLetters14]", File.ReadAllLines(EasyUSB.PATH_INI))
+        w.Close()
+    End Sub
+
+    <Fact>
     Public Sub Un_passo_senza_unita_mostra_l_errore_e_la_chiusura_salva()
         Dim w As form_wizard = APRI()
         Assert.False(w.P_CONFIGURAZIONE_UNITA.Enabled)
