@@ -14,6 +14,7 @@ Public Class Backup
         Dim tasks As New TaskCollection
         Dim task_easyback As New EasyTask
         Try
+            TX_ERRORE.Text = ""
             task_easyback.name = TX_BACKUP.Text
             task_easyback.path_sorgente = TX_SORGENTE.Text
 
@@ -152,7 +153,7 @@ Public Class Backup
 
                                 Next
                             Else
-                                TX_ERRORE.Text = "Seleziona un giorno della settimana"
+                                TX_ERRORE.Text = "Seleziona un mese"
                             End If
 
                             tr_task.EndDay = task_easyback.data.AddYears(99)
@@ -160,6 +161,11 @@ Public Class Backup
                         Case Else
                             TX_ERRORE.Text = "Type errato"
                     End Select
+                    'un giorno o un mese mancante: il task incompleto non resta nello scheduler
+                    If TX_ERRORE.Text <> "" Then
+                        tasks.Remove(task_easyback.name)
+                        Exit Sub
+                    End If
 
                     tr_task.Flags = task_easyback.flag
                 End With
@@ -241,7 +247,7 @@ Public Class Backup
                 Me.BTN_ADD.Enabled = False
                 BackgroundWorker1.RunWorkerAsync(fol.SelectedPath)
                 ' Pumps messages until the size scan finishes, so the loading panel stays drawn.
-                ' Errors inside the worker are swallowed, so info can keep an older value.
+                ' A scan that fails leaves info with no size.
                 While BackgroundWorker1.IsBusy
                     Application.DoEvents()
                 End While
@@ -448,6 +454,7 @@ Public Class Backup
             info = New Info_backup(val)
 
         Catch ex As Exception
+            info = New Info_backup
 
         End Try
 

@@ -57,6 +57,7 @@ Public Class EasybackupDll
         Public PROCEDURA As Boolean = False
         Public PWD_BACKUP As String = _PWD_BACKUP
         Public PWD_CONFIGURAZIONE As String = "configurazione"
+        Public PWD_DESKTOP As String = ""
         Public TENTATIVI As Integer = 0
         Public UNITA_BACKUP As String = ""
         Public UNITA_CONFIGURAZIONE As String = ""

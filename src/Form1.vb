@@ -544,6 +544,7 @@ Public Class Form1
                         Try
                             Dim HDR2 As DEV_BROADCAST_VOLUME
                             HDR2 = DirectCast(System.Runtime.InteropServices.Marshal.PtrToStructure(m.LParam, GetType(DEV_BROADCAST_VOLUME)), DEV_BROADCAST_VOLUME)
+                            If HDR2.DeviceType <> DBT_DEVTYP_VOLUME Then Exit Select
                             Dim DRIVE_LETTER As List(Of String) = GetDriveLettersFromUnitMask(HDR2.Unitmask)
                             For Each unita As String In DRIVE_LETTER
                                 Select Case unita
@@ -590,9 +591,10 @@ Public Class Form1
         Return RET
     End Function
     ''' <summary>
-    ''' Posts WM_CLOSE (&amp;H10) to every top-level window with one of the three titles, looping on
-    ''' FindWindowEx until none is found. PostMessage does not wait, so DoEvents and the 500 ms
-    ''' pauses give the windows time to close before the next title is searched.
+    ''' Posts WM_CLOSE (&amp;H10) once to every top-level window with one of the three titles, each
+    ''' FindWindowEx search starting after the window just found, until none is left. PostMessage
+    ''' does not wait, so DoEvents and the 500 ms pauses give the windows time to close before the
+    ''' next title is searched.
     ''' </summary>
     Sub chiudi_finestre()
         'chiudo tutte le finestre di esplora risorse per evitare errori di storage
@@ -601,7 +603,7 @@ Public Class Form1
             Dim msgi As UInt32 = &H10 'win32 API kod WM_CLOSE
             lret = 0
             Do
-                lret = FindWindowEx(0, 0, Nothing, "Microsoft Windows")
+                lret = FindWindowEx(0, lret, Nothing, "Microsoft Windows")
                 If (lret > 0) Then
                     PostMessage(lret, msgi, 0, 0)
                 Else
@@ -611,7 +613,7 @@ Public Class Form1
             Application.DoEvents()
             Thread.Sleep(500)
             Do
-                lret = FindWindowEx(0, 0, Nothing, "Percorso non disponibile")
+                lret = FindWindowEx(0, lret, Nothing, "Percorso non disponibile")
                 If (lret > 0) Then
                     PostMessage(lret, msgi, 0, 0)
                 Else
@@ -621,7 +623,7 @@ Public Class Form1
             Application.DoEvents()
             Thread.Sleep(500)
             Do
-                lret = FindWindowEx(0, 0, Nothing, "Esplora file")
+                lret = FindWindowEx(0, lret, Nothing, "Esplora file")
                 If (lret > 0) Then
                     PostMessage(lret, msgi, 0, 0)
                 Else
@@ -914,6 +916,9 @@ Public Class Form1
                             LIST_CRYPT.Remove(crypt)
                             Exit For
                         Catch ex As Exception
+                            LOG(ex)
+                            LIST_CRYPT.Remove(crypt)
+                            Exit For
                         End Try
                     Next
                 End If
@@ -1046,10 +1051,10 @@ Public Class Form1
                                             Directory.CreateDirectory(bk_.DESTINO)
                                             Application.DoEvents()
                                         End If
-                                        ' Robocopy runs on its own thread through RunROBOCOPY and
-                                        ' is not joined. The destination count is taken once right
-                                        ' after the start, then the loop waits SLEEP_BAR ms and
-                                        ' moves to the next entry.
+                                        ' Robocopy runs on its own thread through RunROBOCOPY. The
+                                        ' destination count is taken once right after the start, then
+                                        ' the loop waits SLEEP_BAR ms and for the copy to end before
+                                        ' the next entry.
                                         Dim t1 As Thread = New Thread(AddressOf Me.RunROBOCOPY)
                                         t1.Start(bk_.CMD)
                                         Dim NUM_F_DEST As Integer = EasybackupDll.NUM_DIR(bk_.DESTINO)
@@ -1060,6 +1065,7 @@ Public Class Form1
                                         If sender.CancellationPending Then
                                             t1.Abort()
                                         End If
+                                        t1.Join()
                                     Else
                                         LOG("Sorgente non trovata")
                                     End If
@@ -1368,14 +1374,14 @@ Public Class Form1
                 Dim T As Task
                 Dim S As String
                 Dim Creator As String
-                For Index As Integer = 0 To Ts.Count - 1
+                For Index As Integer = Ts.Count - 1 To 0 Step -1
                     T = Ts(Index)
                     S = T.Name
                     Creator = T.Creator
                     If Creator = "EASYBACKUP" Then
                         Dim TEXT = T.Comment
                         Dim NOME As String = S.Substring(0, S.LastIndexOf("."))
-                        Dim ITEM As ListViewItem = LIST_TASK.Items.Add(NOME, 24)
+                        Dim ITEM As ListViewItem = LIST_TASK.Items.Insert(0, NOME, 24)
                         ITEM.SubItems.Add(TEXT)
                     Else
                         Ts.Remove(S)

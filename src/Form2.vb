@@ -208,7 +208,7 @@ Public Class Form2
 
     Private Sub BTN_NUOVO_Click(sender As Object, e As EventArgs) Handles BTN_NUOVO.Click
         Try
-            If MsgBox("Sei Sicuro?", MsgBoxStyle.OkOnly) = MsgBoxResult.Ok Then
+            If MsgBox("Sei Sicuro?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
                 If EasybackupDll.Nuova_Key_P(ENCRYPT.Impostazioni.ADMIN_USER, ENCRYPT.Impostazioni.ADMIN_PASSWORD, ENCRYPT.Impostazioni.DOMINIO) Then
                     TX_ERRORE.Text = "Chiave creata con successo!"
                 Else

@@ -636,6 +636,7 @@ err:
 
                             Try
                                 Dim unm As DEV_BROADCAST_VOLUME = CType(Marshal.PtrToStructure(m.LParam, GetType(DEV_BROADCAST_VOLUME)), DEV_BROADCAST_VOLUME)
+                                If unm.DeviceType <> DBT_DEVTYP_VOLUME Then Exit Select
                                 Dim lista As List(Of String) = GetDriveLettersFromUnitMask(unm.Unitmask)
                                 For Each unz As String In lista
                                     Select Case unz
@@ -735,7 +736,7 @@ err:
                 Me.Invoke(d, New Object() {[TEXT]})
             Else
                 Me.LB_ERRORE.Text = [TEXT]
-                Me.Visible = True
+                If [TEXT] <> "" Then Me.Visible = True
             End If
         Catch ex As Exception
 
@@ -861,7 +862,8 @@ err:
                                 GoTo en
                         End Select
                     Else
-                        If ricevuto.ToLower = "easybackup" Then
+                        'la parola sola vale da questo pc: dalla rete serve EASYBACKUP con la password
+                        If ricevuto.ToLower = "easybackup" AndAlso System.Net.IPAddress.IsLoopback(ip.Address) Then
                             ENCRYPT.Impostazioni.PROCEDURA = True
                             ENCRYPT.Impostazioni.SAVE()
                         End If
@@ -952,6 +954,7 @@ en:
                                         Thread.Sleep(1000)
                                         If sender.CancellationPending Then THBK.Abort()
                                         If sender.CancellationPending Then Continue For
+                                        THBK.Join()
                                     Else
                                         LOG("Sorgente non trovata", True, True)
                                     End If
@@ -1023,7 +1026,7 @@ en:
             th.Start(ENCRYPT.Partizione_Portable.Unita)
             SendEmail(False)
         Catch ex As Exception
-
+            LOG(ex.Message, False, True)
         End Try
     End Sub
     Public Sub PROCEDURA1()

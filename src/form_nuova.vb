@@ -64,12 +64,14 @@ Public Class form_nuova
                 TX_PASSWORD2.Text = ""
                 Exit Sub
             Else
-                Select Case tipo
+                Select Case tipo.ToUpper
 
                     Case "PWD_BACKUP"
                         encrypt.Impostazioni.PWD_BACKUP = tx1
                     Case "PWD_CONFIGURAZIONE"
                         encrypt.Impostazioni.PWD_CONFIGURAZIONE = tx1
+                    Case "PWD_DESKTOP"
+                        encrypt.Impostazioni.PWD_DESKTOP = tx1
                 End Select
                 ' TENTATIVI is reset together with the new password so that a single save() writes
                 ' both.

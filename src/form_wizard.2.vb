@@ -16,6 +16,7 @@ Partial Public Class form_wizard
                 If (Not EasybackupDll.CHECK_DDCON("", "", "")) Then
                     MESSAGGIO("Contattare assistenza , driver non installati")
                     Me.Close()
+                    Return
                 End If
                 ' ENCRYPT must exist before AVVIA_WIZARD, REFRESH_DRIVER and FormClosing use it.
                 ENCRYPT = New EasybackupDll

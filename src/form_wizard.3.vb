@@ -388,16 +388,17 @@ Partial Public Class form_wizard
                     Select Case DATA.Tipo.ToLower
                         Case "c"  'CONFIGURAZIONE UNITA
                             ' Each encrypted drive follows the same order: start encryption, wait
-                            ' for it to finish, relabel, record the letter, then dismount.
+                            ' for it to finish, relabel, record the letter, then dismount. A drive
+                            ' whose encryption fails is left as it is and the next step runs.
                             Partizione_Configurazione.Crypta(DATA.Unita, DATA.Bonifica)
-                            AVANZAMENTO(DATA.Unita)
+                            If Not AVANZAMENTO(DATA.Unita) Then Continue For
                             CHANGE_LABEL(DATA.Unita, "Unità di Configurazione")
                             Partizione_Configurazione.Unita = DATA.Unita
                             Partizione_Configurazione.Smonta(False)
                         Case "b" 'BACKUP UNITA
                             If DATA.Cripta Then 'BACKUP CRIPTATO PER I LAVORI
                                 Partizione_Lavoro.Crypta(DATA.Unita, DATA.Bonifica)
-                                AVANZAMENTO(DATA.Unita)
+                                If Not AVANZAMENTO(DATA.Unita) Then Continue For
                                 CHANGE_LABEL(DATA.Unita, "Unità di Backup consultabile")
                                 Partizione_Lavoro.Unita = DATA.Unita
                                 Partizione_Lavoro.Smonta(False)
@@ -408,13 +409,13 @@ Partial Public Class form_wizard
                                     Impostazioni.UNITA_BACKUP = DATA.Unita
                                     Impostazioni.SAVE()
                                 Else
-                                    Me.LB_ERRORI.Text = "Errore generazione unità di backup consultabile"
+                                    BGW_CRYPTA.ReportProgress(-2, "Errore generazione unità di backup consultabile")
                                 End If
 
                             End If
                         Case "r" 'UNITA REMOVIBILE
                             Partizione_Portable.Crypta(DATA.Unita, DATA.Bonifica)
-                            AVANZAMENTO(DATA.Unita)
+                            If Not AVANZAMENTO(DATA.Unita) Then Continue For
                             CHANGE_LABEL(DATA.Unita, "Unità di Removibile")
                             Partizione_Portable.Unita = DATA.Unita
                             ' An empty marker file is created when missing. Dispose closes the
@@ -495,9 +496,9 @@ Partial Public Class form_wizard
     End Sub
     ''' <summary>
     ''' Called from the worker thread. It polls Info every SLEEP_CRY ms and has no timeout. The loop
-    ''' ends only when Status is False or Encrypt reaches 100.
+    ''' ends only when Status is False or Encrypt reaches 100; only the latter returns True.
     ''' </summary>
-    Public Sub AVANZAMENTO(u As String)
+    Public Function AVANZAMENTO(u As String) As Boolean
         Try
             Do
                 System.Threading.Thread.Sleep(SLEEP_CRY)
@@ -505,7 +506,7 @@ Partial Public Class form_wizard
                 Dim XinfoPartizione As info = EasybackupDll.Info(u, Impostazioni.ADMIN_USER, Impostazioni.ADMIN_PASSWORD, Impostazioni.DOMINIO)
                 If XinfoPartizione.Status = False Then
                     BGW_CRYPTA.ReportProgress(-1, "Contattare assistenza , errore criptazione : " & ErroreDLL)
-                    Exit Sub
+                    Return False
                 Else
                     ' Values below 100 are passed on as the bar percentage. At 100 or more the bar
                     ' is set to exactly 100.
@@ -514,14 +515,14 @@ Partial Public Class form_wizard
                     Else
                         BGW_CRYPTA.ReportProgress(100)
                         Application.DoEvents()
-                        Exit Sub
+                        Return True
                     End If
                 End If
             Loop
         Catch ex As Exception
             BGW_CRYPTA.ReportProgress(-2, ex.Message)
         End Try
-    End Sub
+    End Function
 
     'LETTERE UNITA
     Public Function PROSSIMA_LETTERA(LETTERA As String, PROSSIMA As String) As Boolean

@@ -493,7 +493,7 @@ Partial Class form_wizard
         Me.CB_UNITA_CONFIGURAZIONE.Name = "CB_UNITA_CONFIGURAZIONE"
         Me.CB_UNITA_CONFIGURAZIONE.Size = New System.Drawing.Size(128, 21)
         Me.CB_UNITA_CONFIGURAZIONE.TabIndex = 4
-        Me.CB_UNITA_CONFIGURAZIONE.ValueMember = "Table1.Column1"
+        Me.CB_UNITA_CONFIGURAZIONE.ValueMember = "Table1.drive"
         '
         'DataSet1
         '
@@ -1050,7 +1050,7 @@ Partial Class form_wizard
         Me.CB_UNITA_BACKUP.Name = "CB_UNITA_BACKUP"
         Me.CB_UNITA_BACKUP.Size = New System.Drawing.Size(128, 21)
         Me.CB_UNITA_BACKUP.TabIndex = 4
-        Me.CB_UNITA_BACKUP.ValueMember = "Table2.Column1"
+        Me.CB_UNITA_BACKUP.ValueMember = "Table2.drive"
         '
         'Label14
         '
@@ -1236,7 +1236,7 @@ Partial Class form_wizard
         Me.CB_UNITA_REMOVIBILE.Name = "CB_UNITA_REMOVIBILE"
         Me.CB_UNITA_REMOVIBILE.Size = New System.Drawing.Size(128, 21)
         Me.CB_UNITA_REMOVIBILE.TabIndex = 4
-        Me.CB_UNITA_REMOVIBILE.ValueMember = "Table3.Column1"
+        Me.CB_UNITA_REMOVIBILE.ValueMember = "Table3.drive"
         '
         'Label36
         '

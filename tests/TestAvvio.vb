@@ -34,6 +34,12 @@ Public Class TestAvvio
             Assert.Contains("Contattare assistenza , driver non installati", VISTE(0))
             Assert.True(f.CHIUDI)
             Assert.False(f.AVVIATO)
+            'il wizard si ferma allo stesso messaggio, senza cercare le unità
+            Dim w As New form_wizard
+            w.Show()
+            ATTENDI(Function() False, 5)
+            Assert.Equal(2, VISTE.Count)
+            Assert.Contains("Contattare assistenza , driver non installati", VISTE(1))
         Finally
             File.Move(dccon & ".via", dccon)
         End Try

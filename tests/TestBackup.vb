@@ -20,6 +20,28 @@ Public Class TestBackup
         Return d
     End Function
 
+    ''' <summary>
+    ''' Un file della sorgente che Robocopy legge solo quando il test lo libera (una FIFO): la
+    ''' copia dura finché il test vuole.
+    ''' </summary>
+    Private Shared Function TUBO(cartella As String) As String
+        Dim f As String = Path.Combine(cartella, "tubo")
+        Process.Start("mkfifo", "'" & f & "'").WaitForExit()
+        Return f
+    End Function
+    Private Shared Sub LIBERA(tubo As String)
+        Process.Start("timeout", "10 sh -c ""echo fine > '" & tubo & "'""").WaitForExit()
+        File.Delete(tubo)
+    End Sub
+    ''' <summary>
+    ''' La copia è in corso: il backup non deve dirsi finito prima che il test liberi la FIFO.
+    ''' </summary>
+    Private Function IN_CORSO(nome As String) As Boolean
+        ATTENDI(Function() LOG_TESTO.Contains("Inizio backup " & nome))
+        ATTENDI(Function() False, 3)
+        Return LOG_TESTO.Contains("Inizio backup " & nome) AndAlso Not LOG_TESTO.Contains("Fine backup " & nome)
+    End Function
+
     Private Function NUOVO_BACKUP(nome As String, sorgente As String, destino As String, tipo As String, Optional prima As Action(Of Backup) = Nothing) As Backup
         Dim b As New Backup
         b.ENCRYPT = New EasybackupDll
@@ -81,6 +103,13 @@ Public Class TestBackup
         Assert.Equal(4, CInt(tr.Month))
         Assert.Equal(8192, tr.Day)
         Assert.StartsWith("At ", tr.Text)
+        'senza il giorno o il mese il task non si salva e il dialogo resta aperto con l'errore
+        b = NUOVO_BACKUP("Sett", CARTELLA("s"), CARTELLA("d"), "RB_WEEK")
+        Assert.Equal("Seleziona un giorno della settimana", b.TX_ERRORE.Text)
+        b = NUOVO_BACKUP("Senza mese", CARTELLA("s"), CARTELLA("d"), "RB_MENSILE", Sub(m) m.CB_MESE.SelectedIndex = 3)
+        Assert.Equal("Seleziona un mese", b.TX_ERRORE.Text)
+        Assert.False(b.IsDisposed)
+        Assert.Equal(1, TASKS.Count)
     End Sub
 
     <Fact>
@@ -117,10 +146,13 @@ Public Class TestBackup
         PASSWORD("easybackup")
         Dim f As New Form1
         f.Show()
+        Dim tappo As String = TUBO(sorgente)
         TASKS.Item("Dati").Run()
+        Assert.True(IN_CORSO("Dati"))
+        LIBERA(tappo)
         Assert.True(ATTENDI(Function() File.Exists(Path.Combine(destino, "dati", "sotto", "tre.txt")) AndAlso LOG_TESTO.Contains("Fine backup Dati")))
         Assert.Equal("2", File.ReadAllText(Path.Combine(destino, "dati", "due.txt")))
-        Assert.Contains("Files : 3 copied", File.ReadAllText(EasybackupDll.PATH_BKP))
+        Assert.Contains("Files : 4 copied", File.ReadAllText(EasybackupDll.PATH_BKP))
         Assert.True(ATTENDI(Function() TASKS.Count = 0))
         Assert.Empty(Directory.GetFiles(EasybackupDll.DIR_TAS))
         'dopo lo Stop il gestore copia ancora i backup che arrivano
@@ -130,6 +162,26 @@ Public Class TestBackup
         TASKS.Item("Dopo").Run()
         Assert.True(ATTENDI(Function() File.Exists(Path.Combine(altra, "dati", "uno.txt"))))
         CHIUDI_GESTORE(f)
+    End Sub
+
+    <Fact>
+    Public Sub Il_vassoio_copia_il_task_fino_alla_fine()
+        Dim sorgente As String = CARTELLA("quaderno")
+        File.WriteAllText(Path.Combine(sorgente, "uno.txt"), "1")
+        Dim tappo As String = TUBO(sorgente)
+        Dim destino As String = CARTELLA("vassoio")
+        File.WriteAllText(EasybackupDll.PATH_LOG, "")
+        PASSWORD("easybackup")
+        Dim f As Form_default = AVVIA()
+        Dim t As New EasyTask With {.name = "Sera", .path_sorgente = sorgente, .path_destino = destino, .types = "Giornaliero"}
+        t.arg.Add("/e")
+        Process.Start(EasybackupDll.PATH_EASYTASK, t.To_cmd)
+        Assert.True(IN_CORSO("Sera"))
+        LIBERA(tappo)
+        Assert.True(ATTENDI(Function() LOG_TESTO.Contains("Fine backup Sera")))
+        Assert.Equal("1", File.ReadAllText(Path.Combine(destino, "quaderno", "uno.txt")))
+        f.CHIUDI = True
+        ATTENDI(Function() Not f.BGW_BACKUP.IsBusy)
     End Sub
 
     <Fact>

@@ -146,6 +146,13 @@ Public Class TestGestore
     Public Sub Nuova_chiave_portatile()
         Dim f2 As New Form2
         f2.Show()
+        'alla domanda si può rinunciare: nessuna chiave nuova
+        RISPONDI(Sub(m)
+                     Dim annulla As Button = TUTTI(m).OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = DialogResult.Cancel)
+                     If annulla IsNot Nothing Then annulla.PerformClick() Else m.DialogResult = DialogResult.OK
+                 End Sub)
+        CHIAMA(f2, "BTN_NUOVO_Click", f2, EventArgs.Empty)
+        Assert.False(File.Exists(EasybackupDll.PATH_KEY_P))
         RISPONDI(Sub(m) m.DialogResult = DialogResult.OK)
         CHIAMA(f2, "BTN_NUOVO_Click", f2, EventArgs.Empty)
         Assert.Equal("Chiave creata con successo!", f2.TX_ERRORE.Text)
@@ -202,6 +209,13 @@ Public Class TestGestore
         Assert.Equal("tecnico", EasybackupDll.Impostazioni.PWD_CONFIGURAZIONE)
         Assert.Equal(0, EasybackupDll.Impostazioni.TENTATIVI)
         Assert.True(fn.IsDisposed)
+        'il tipo scritto in un altro modo, e la password desktop, si salvano anch'essi
+        fn = New form_nuova
+        fn.tipo = "Pwd_Desktop"
+        fn.Show()
+        PASSWORD("easybackup")
+        prova("scrivania", "scrivania")
+        Assert.Contains("PWD_DESKTOP=scrivania", File.ReadAllText(EasybackupDll.PATH_IMPOSTAZIONI))
     End Sub
 
     <Fact>

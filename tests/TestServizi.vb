@@ -41,6 +41,12 @@ Public Class TestServizi
         Assert.Equal("check errato", COMANDO("abc/CHIUDI"))
         Assert.Contains("Check errato , abc/CHIUDI", LOG_TESTO)
         Assert.Equal("check errato", COMANDO("abc/MONTA"))
+        'la parola sola da un altro indirizzo, non da questo pc, non avvia la procedura
+        Dim rete As IPAddress = NetworkInformation.NetworkInterface.GetAllNetworkInterfaces.SelectMany(Function(n) n.GetIPProperties.UnicastAddresses).
+            Select(Function(a) a.Address).First(Function(a) a.AddressFamily = AddressFamily.InterNetwork AndAlso Not IPAddress.IsLoopback(a))
+        Using altro As New UdpClient(New IPEndPoint(rete, 0))
+            altro.Send(Encoding.ASCII.GetBytes("easybackup"), 10, New IPEndPoint(IPAddress.Loopback, 12345))
+        End Using
         Assert.Equal("password errata", COMANDO("x/EASYBACKUP/sbagliata"))
         Assert.False(EasybackupDll.Impostazioni.PROCEDURA)
         f.CHIUDI = True

@@ -25,6 +25,18 @@ Public Class TestWizard
         Next
     End Sub
 
+    ''' <summary>
+    ''' Spunta l'unità removibile, con questa lettera e la prima bonifica, e preme Esegui.
+    ''' </summary>
+    Private Shared Sub ESEGUI_REMOVIBILE(w As form_wizard, lettera As String)
+        w.CH_REMOVIBILE.Checked = True
+        w.CB_UNITA_REMOVIBILE.DataSource = Nothing
+        w.CB_UNITA_REMOVIBILE.Items.Add(lettera)
+        w.CB_UNITA_REMOVIBILE.SelectedIndex = 0
+        w.CB_BONIFICA_REMOVIBILE.SelectedIndex = 0
+        CHIAMA(w, "BTN_ESEGUI_Click", w, EventArgs.Empty)
+    End Sub
+
     Private Function APRI() As form_wizard
         Dim w As New form_wizard
         w.Show()
@@ -111,12 +123,7 @@ Public Class TestWizard
         EasyUSB.PATH_INI = Path.Combine(Path.GetTempPath, "easyback_usbdlm.ini")
         File.Delete(EasyUSB.PATH_INI)
         Dim w As form_wizard = APRI()
-        w.CH_REMOVIBILE.Checked = True
-        w.CB_UNITA_REMOVIBILE.DataSource = Nothing
-        w.CB_UNITA_REMOVIBILE.Items.Add("G")
-        w.CB_UNITA_REMOVIBILE.SelectedIndex = 0
-        w.CB_BONIFICA_REMOVIBILE.SelectedIndex = 0
-        CHIAMA(w, "BTN_ESEGUI_Click", w, EventArgs.Empty)
+        ESEGUI_REMOVIBILE(w, "G")
         Assert.True(ATTENDI(Function() w.LB_ERRORI.Text = "Criptazione completata", 60))
         Assert.Equal("100", CAMPO_VOLUME("G", 4))
         Using sha As Security.Cryptography.SHA256 = Security.Cryptography.SHA256.Create
@@ -136,6 +143,11 @@ Public Class TestWizard
         CHIAMA(w, "BTN_ESEGUI_Click", w, EventArgs.Empty)
         Assert.NotEqual("", w.LB_ERRORI.Text)
         Assert.False(w.BGW_CRYPTA.IsBusy)
+        'un volume che non si cripta (già criptato con un'altra password) non diventa il removibile
+        VOLUME("G", "Removable", "", 100, "altra")
+        ESEGUI_REMOVIBILE(w, "G")
+        Assert.True(ATTENDI(Function() Not w.BGW_CRYPTA.IsBusy, 30))
+        Assert.Equal("", EasybackupDll.Impostazioni.UNITA_REMOVIBILE)
         File.Delete(EasybackupDll.PATH_IMPOSTAZIONI)
         w.Close()
         Assert.True(File.Exists(EasybackupDll.PATH_IMPOSTAZIONI))

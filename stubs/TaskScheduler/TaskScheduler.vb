@@ -15,14 +15,14 @@ Namespace Edanmo.TaskScheduler
             Return Path.Combine(CARTELLA, name)
         End Function
         ''' <summary>
-        ''' The tasks as they were when the collection was made: removing one keeps the indexes.
+        ''' The tasks in the folder now, by name: removing one moves the later ones down.
         ''' </summary>
-        Private ReadOnly NOMI As String() = New String() {}
-        Public Sub New()
-            If Not Directory.Exists(CARTELLA) Then Exit Sub
-            NOMI = Directory.GetFiles(CARTELLA, "*.job")
-            Array.Sort(NOMI, StringComparer.OrdinalIgnoreCase)
-        End Sub
+        Private Function NOMI() As String()
+            If Not Directory.Exists(CARTELLA) Then Return New String() {}
+            Dim files() As String = Directory.GetFiles(CARTELLA, "*.job")
+            Array.Sort(files, StringComparer.OrdinalIgnoreCase)
+            Return files
+        End Function
 
         Public ReadOnly Property Count As Integer
             Get
