@@ -776,7 +776,7 @@ err:
                     Continue Do
                 End If
                 If sender.CancellationPending Then Exit Do
-                Thread.Sleep(1000)
+                Thread.Sleep(SLEEP_PRO)
                 GET_PING()
                 If sender.CancellationPending Then Exit Do
                 GET_TASK()
@@ -921,14 +921,14 @@ en:
                 End If
             Loop Until CHIUDI
             Application.DoEvents()
-            Thread.Sleep(1000)
+            Thread.Sleep(SLEEP_FIN)
         Catch ex As Exception
         End Try
     End Sub
     Private Sub BGW_BACKUP_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BGW_BACKUP.DoWork 'AVVIO BACKUP
         Do
             Try
-                Thread.Sleep(1000)
+                Thread.Sleep(SLEEP_BKP)
                 Dim nome As String = ""
                 If LIST_BACKUP.Count > 0 Then
                     For z As Integer = LIST_BACKUP.Count - 1 To 0 Step -1
@@ -951,7 +951,7 @@ en:
                                         End If
                                         Dim THBK As New Thread(AddressOf RunROBOCOPY)
                                         THBK.Start(bp.CMD)
-                                        Thread.Sleep(1000)
+                                        Thread.Sleep(SLEEP_BAR)
                                         If sender.CancellationPending Then THBK.Abort()
                                         If sender.CancellationPending Then Continue For
                                         THBK.Join()
@@ -1368,7 +1368,7 @@ en:
 
                     End If
                 End If
-                Thread.Sleep(1000)
+                Thread.Sleep(SLEEP_FIND)
             Catch ex As Exception
                 LOG(ex, True, True)
             End Try
@@ -1385,12 +1385,12 @@ en:
                             ENCRYPT.Impostazioni.PROCEDURA = True
                             ENCRYPT.Impostazioni.SAVE()
                         End If
-                        Thread.Sleep(1000)
+                        Thread.Sleep(SLEEP_PIN)
                     Else
-                        Thread.Sleep(1000)
+                        Thread.Sleep(SLEEP_PIN)
                     End If
                 Else
-                    Thread.Sleep(1000)
+                    Thread.Sleep(SLEEP_PIN)
                 End If
             End With
         Catch ex As Exception

@@ -238,19 +238,17 @@ Partial Public Class form_wizard
 
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         Try
-            ' WParam 0x8000 is DBT_DEVICEARRIVAL and 0x8004 is DBT_DEVICEREMOVECOMPLETE. Nothing
-            ' refreshes before AVVIA_WIZARD sets AVVIATO, or while BGW_CRYPTA is busy, because a
-            ' refresh calls Smonta_All and mounts and unmounts every drive.
+            ' Nothing refreshes before AVVIA_WIZARD sets AVVIATO, or while BGW_CRYPTA is busy,
+            ' because a refresh calls Smonta_All and mounts and unmounts every drive.
             If AVVIATO AndAlso m.Msg = WM_DEVICECHANGE Then
                 Select Case m.WParam.ToInt32
 
-                    Case &H8000
-                        If BGW_CRYPTA.IsBusy = True Then
-                        Else
+                    Case DBT_DEVICEARRIVAL
+                        If BGW_CRYPTA.IsBusy = False Then
                             REFRESH_WIZARD()
                         End If
 
-                    Case &H8004
+                    Case DBT_DEVICEREMOVECOMPLETE
                         If BGW_CRYPTA.IsBusy = False Then
                             REFRESH_WIZARD()
                         End If
