@@ -338,17 +338,17 @@ Partial Public Class form_wizard
                         For I As Integer = 0 To DT_BACKUP.Rows.Count - 2
 
                             Try
-                                Dim Lettera_Backup As String
                                 Dim Lettera_Configurazione As String
-                                Lettera_Backup = DT_BACKUP.Rows(I)("drive").ToString
-                                Lettera_Configurazione = DT_CONFIGURAZIONE.Rows(I + 1)("drive").ToString
+                                Dim Lettera_Backup As String
+                                Lettera_Configurazione = DT_BACKUP.Rows(I)("drive").ToString
+                                Lettera_Backup = DT_CONFIGURAZIONE.Rows(I + 1)("drive").ToString
                                 ' With fixed drives D, E, G, the first pair tried is D and E. If
                                 ' PROSSIMA_LETTERA accepts it, D goes to the configuration combo
                                 ' and E to the backup combo.
-                                If PROSSIMA_LETTERA(Lettera_Backup, Lettera_Configurazione) Then
+                                If PROSSIMA_LETTERA(Lettera_Configurazione, Lettera_Backup) Then
 
-                                    CB_UNITA_CONFIGURAZIONE.Text = Lettera_Backup
-                                    CB_UNITA_BACKUP.Text = Lettera_Configurazione
+                                    CB_UNITA_CONFIGURAZIONE.Text = Lettera_Configurazione
+                                    CB_UNITA_BACKUP.Text = Lettera_Backup
                                     P_CONFIGURAZIONE_UNITA.Enabled = True
                                     Return
                                 End If
@@ -413,10 +413,10 @@ Partial Public Class form_wizard
                 Next
                 MESSAGGIO("Errore Unità, per la configurazione del backup removibile l' unità deve essere consecutiva a quella di backup consultabile")
 
-                Dim lettera_riv As String
-                lettera_riv = NEXT_LETTER(UNITA_BACKUP)
+                Dim lettera_consigliata As String
+                lettera_consigliata = NEXT_LETTER(UNITA_BACKUP)
                 Dim form_unita As New form_unita
-                form_unita.messaggio = "Apri gestione dischi per correggere l' unità removibile, lettera consigliata " & lettera_riv
+                form_unita.messaggio = "Apri gestione dischi per correggere l' unità removibile, lettera consigliata " & lettera_consigliata
                 form_unita.ShowDialog()
             Else
                 MESSAGGIO("Errore Unità, per la configurazione del backup removibile deve essere presente o schedulata l'unita di backup cosultabile")
@@ -526,15 +526,15 @@ Partial Public Class form_wizard
 
     Public Sub LOAD_BACKUP()
         Try
-            Dim CONFIGURAZIONE_WIZARD As New wizardclass
+            Dim BACKUP_WIZARD As New wizardclass
 
-            If CONFIGURAZIONE_WIZARD.LOAD_BACKUP() Then
-                CB_UNITA_BACKUP.Text = CONFIGURAZIONE_WIZARD.Unita.ToUpper
-                CB_BONIFICA_BACKUP.Text = CONFIGURAZIONE_WIZARD.Bonifica
-                CH_BACKUP_CRIPTA.Checked = CONFIGURAZIONE_WIZARD.Cripta
-                CH_BACKUP_PASSWORD.Checked = CONFIGURAZIONE_WIZARD.Password
+            If BACKUP_WIZARD.LOAD_BACKUP() Then
+                CB_UNITA_BACKUP.Text = BACKUP_WIZARD.Unita.ToUpper
+                CB_BONIFICA_BACKUP.Text = BACKUP_WIZARD.Bonifica
+                CH_BACKUP_CRIPTA.Checked = BACKUP_WIZARD.Cripta
+                CH_BACKUP_PASSWORD.Checked = BACKUP_WIZARD.Password
             Else
-                MESSAGGIO(CONFIGURAZIONE_WIZARD.Errore)
+                MESSAGGIO(BACKUP_WIZARD.Errore)
 
             End If
 

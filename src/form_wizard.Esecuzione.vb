@@ -312,31 +312,31 @@ Partial Public Class form_wizard
     ''' destinations use the same layout on the backup drive.
     ''' </summary>
     Public Function W_BACKUP(U As String) As wizardclass
-        Dim C As New wizardclass
+        Dim CLS As New wizardclass
         Try
-            C.Tipo = "B"
-            C.Unita = Me.CB_UNITA_BACKUP.Text.Trim.Substring(0, 1).ToLower
-            C.Bonifica = Me.CB_BONIFICA_BACKUP.Text.Trim.ToLower
+            CLS.Tipo = "B"
+            CLS.Unita = Me.CB_UNITA_BACKUP.Text.Trim.Substring(0, 1).ToLower
+            CLS.Bonifica = Me.CB_BONIFICA_BACKUP.Text.Trim.ToLower
 
-            C.Sorgente_Path = Quaderno.WINDAT
-            C.Sorgente_User = U & ":" & C.Sorgente_Path & "USER\"
-            C.Sorgente_Dati = U & ":" & C.Sorgente_Path & "DATI\"
-            C.Sorgente_Pixel = U & ":\PIXIMAGE\"
+            CLS.Sorgente_Path = Quaderno.WINDAT
+            CLS.Sorgente_User = U & ":" & CLS.Sorgente_Path & "USER\"
+            CLS.Sorgente_Dati = U & ":" & CLS.Sorgente_Path & "DATI\"
+            CLS.Sorgente_Pixel = U & ":\PIXIMAGE\"
 
-            C.Destino_Path = Quaderno.WINDAT
-            C.Destino_Dati = C.Unita & ":" & C.Destino_Path & "DATI\"
-            C.Destino_User = C.Unita & ":" & C.Destino_Path & "USER\"
-            C.Destino_Pixel = C.Unita & ":\PIXIMAGE\"
-            C.Cripta = CH_BACKUP_CRIPTA.Checked
-            C.Password = CH_BACKUP_PASSWORD.Checked
-            C.SALVA_BACKUP()
+            CLS.Destino_Path = Quaderno.WINDAT
+            CLS.Destino_Dati = CLS.Unita & ":" & CLS.Destino_Path & "DATI\"
+            CLS.Destino_User = CLS.Unita & ":" & CLS.Destino_Path & "USER\"
+            CLS.Destino_Pixel = CLS.Unita & ":\PIXIMAGE\"
+            CLS.Cripta = CH_BACKUP_CRIPTA.Checked
+            CLS.Password = CH_BACKUP_PASSWORD.Checked
+            CLS.SALVA_BACKUP()
         Catch ex As Exception
             LOG(ex)
-            C.Errore = ex.Message
-            C.Check = False
+            CLS.Errore = ex.Message
+            CLS.Check = False
         End Try
 
-        Return C
+        Return CLS
     End Function
     Public Function W_REMOVIBILE() As wizardclass
         Dim CLS As New wizardclass
@@ -503,15 +503,15 @@ Partial Public Class form_wizard
             Do
                 System.Threading.Thread.Sleep(SLEEP_CRY)
                 Application.DoEvents()
-                Dim XinfoPartizione As info = EasybackupDll.Info(u, Impostazioni.ADMIN_USER, Impostazioni.ADMIN_PASSWORD, Impostazioni.DOMINIO)
-                If XinfoPartizione.Status = False Then
+                Dim INFO_PARTIZIONE As info = EasybackupDll.Info(u, Impostazioni.ADMIN_USER, Impostazioni.ADMIN_PASSWORD, Impostazioni.DOMINIO)
+                If INFO_PARTIZIONE.Status = False Then
                     BGW_CRYPTA.ReportProgress(-1, "Contattare assistenza , errore criptazione : " & ErroreDLL)
                     Return False
                 Else
                     ' Values below 100 are passed on as the bar percentage. At 100 or more the bar
                     ' is set to exactly 100.
-                    If XinfoPartizione.Encrypt < 100 Then
-                        BGW_CRYPTA.ReportProgress(XinfoPartizione.Encrypt)
+                    If INFO_PARTIZIONE.Encrypt < 100 Then
+                        BGW_CRYPTA.ReportProgress(INFO_PARTIZIONE.Encrypt)
                     Else
                         BGW_CRYPTA.ReportProgress(100)
                         Application.DoEvents()
