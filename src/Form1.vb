@@ -226,8 +226,8 @@ Public Class Form1
                 Dim drvType As System.IO.DriveType = d.DriveType
 
                 If drvType = DriveType.Removable Or drvType = DriveType.Fixed Then
-                    Dim DRIVE_LETTER = d.Name
-                    Dim DRIVE_VALUE As String = DRIVE_LETTER.Substring(0, 1)
+                    Dim DRIVE_NAME = d.Name
+                    Dim DRIVE_VALUE As String = DRIVE_NAME.Substring(0, 1)
                     RET.Add(DRIVE_VALUE)
                 End If
             Catch ex As Exception
@@ -418,8 +418,8 @@ Public Class Form1
             Dim d As System.IO.DriveInfo
             For Each d In System.IO.DriveInfo.GetDrives()
                 If d.IsReady Then
-                    Dim DRIVE_LETTER = d.Name
-                    Dim DRIVE_VALUE As String = DRIVE_LETTER.Substring(0, 1)
+                    Dim DRIVE_NAME = d.Name
+                    Dim DRIVE_VALUE As String = DRIVE_NAME.Substring(0, 1)
                     If DRIVE_VALUE = unita Then
                         If d.VolumeLabel = "EASYBACKUP" Then
                             Return True
@@ -542,10 +542,10 @@ Public Class Form1
 
 
                         Try
-                            Dim HDR2 As DEV_BROADCAST_VOLUME
-                            HDR2 = DirectCast(System.Runtime.InteropServices.Marshal.PtrToStructure(m.LParam, GetType(DEV_BROADCAST_VOLUME)), DEV_BROADCAST_VOLUME)
-                            If HDR2.DeviceType <> DBT_DEVTYP_VOLUME Then Exit Select
-                            Dim DRIVE_LETTER As List(Of String) = GetDriveLettersFromUnitMask(HDR2.Unitmask)
+                            Dim RemovedDevice As DEV_BROADCAST_VOLUME
+                            RemovedDevice = DirectCast(System.Runtime.InteropServices.Marshal.PtrToStructure(m.LParam, GetType(DEV_BROADCAST_VOLUME)), DEV_BROADCAST_VOLUME)
+                            If RemovedDevice.DeviceType <> DBT_DEVTYP_VOLUME Then Exit Select
+                            Dim DRIVE_LETTER As List(Of String) = GetDriveLettersFromUnitMask(RemovedDevice.Unitmask)
                             For Each unita As String In DRIVE_LETTER
                                 Select Case unita
 
@@ -600,12 +600,12 @@ Public Class Form1
         'chiudo tutte le finestre di esplora risorse per evitare errori di storage
         Try
             Dim lret As Integer
-            Dim msgi As UInt32 = &H10 'win32 API kod WM_CLOSE
+            Dim WM_CLOSE As UInt32 = &H10
             lret = 0
             Do
                 lret = FindWindowEx(0, lret, Nothing, "Microsoft Windows")
                 If (lret > 0) Then
-                    PostMessage(lret, msgi, 0, 0)
+                    PostMessage(lret, WM_CLOSE, 0, 0)
                 Else
                     Exit Do
                 End If
@@ -615,7 +615,7 @@ Public Class Form1
             Do
                 lret = FindWindowEx(0, lret, Nothing, "Percorso non disponibile")
                 If (lret > 0) Then
-                    PostMessage(lret, msgi, 0, 0)
+                    PostMessage(lret, WM_CLOSE, 0, 0)
                 Else
                     Exit Do
                 End If
@@ -625,7 +625,7 @@ Public Class Form1
             Do
                 lret = FindWindowEx(0, lret, Nothing, "Esplora file")
                 If (lret > 0) Then
-                    PostMessage(lret, msgi, 0, 0)
+                    PostMessage(lret, WM_CLOSE, 0, 0)
                 Else
                     Exit Do
                 End If
@@ -663,7 +663,7 @@ Public Class Form1
             Select Case form.AZIONE.ToLower
                 Case "cripta"
                     If form.CERTIFICATO Then
-                        Dim w As New wizard(form.UNITA, form.FORMAT, form.TIPO, False)
+                        Dim w As New wizard(form.UNITA, form.BONIFICA, form.TIPO, False)
                         Crypta(w)
                     Else
                         If MsgBox("Vuoi formattare l'unità ? ", vbYesNo) = vbYes Then
@@ -1138,13 +1138,13 @@ Public Class Form1
                         BAR.Value = BAR.Maximum
                     Case -1
                         'AZIONE SUL SORGENTE
-                        Dim RET_BACKAP As Integer = e.UserState
+                        Dim NUM_F As Integer = e.UserState
                         ' The maximum is kept at least 1, so an empty source still gives a valid
                         ' bar.
-                        If RET_BACKAP <= 0 Then
-                            RET_BACKAP = 1
+                        If NUM_F <= 0 Then
+                            NUM_F = 1
                         End If
-                        BAR.Maximum = RET_BACKAP
+                        BAR.Maximum = NUM_F
                         BAR.Value = 0
                     Case Else
 
@@ -1335,8 +1335,8 @@ Public Class Form1
             Dim drive As System.IO.DriveInfo
             For Each drive In System.IO.DriveInfo.GetDrives()
                 If drive.IsReady Then
-                    Dim DRIVE_LETTER = drive.Name
-                    Dim DRIVE_VALUE As String = DRIVE_LETTER.Substring(0, 1)
+                    Dim DRIVE_NAME = drive.Name
+                    Dim DRIVE_VALUE As String = DRIVE_NAME.Substring(0, 1)
                     If DRIVE_VALUE = u Then
                         drive.VolumeLabel = t
                         Return True

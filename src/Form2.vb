@@ -10,7 +10,7 @@ Public Class Form2
     Dim ENCRYPT As EasybackupDll
     Public AZIONE As String = ""
     Public UNITA As String = ""
-    Public FORMAT As String = ""
+    Public BONIFICA As String = ""
     Public TIPO As String = ""
     Public CERTIFICATO As Boolean = True
 
@@ -107,8 +107,8 @@ Public Class Form2
 
             UNITA = UNITA.Substring(0, 1)
             ' Lower-cased combo text, e.g. "Completa" becomes "completa". The combo accepts typed
-            ' text, so any value can reach FORMAT.
-            FORMAT = CB_BONIFICA.Text.ToLower
+            ' text, so any value can reach BONIFICA.
+            BONIFICA = CB_BONIFICA.Text.ToLower
             If RB_LAVORO.Checked Then
                 TIPO = "L"
 
@@ -159,13 +159,13 @@ Public Class Form2
             AZIONE = "importa"
             TX_ERRORE.Text = ""
             If Me.OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim SelectedFolder As String = OpenFileDialog1.FileName
+                Dim SelectedFile As String = OpenFileDialog1.FileName
                 ' An existing key is replaced only after the user answers Yes.
                 If System.IO.File.Exists(EasybackupDll.PATH_KEY_P) Then
                     If MsgBox("Esiste gia una chiave , vuoi sovrasciverla ? ", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
                 End If
-                If SelectedFolder <> "" Then
-                    My.Computer.FileSystem.CopyFile(SelectedFolder, EasybackupDll.PATH_KEY_P, True)
+                If SelectedFile <> "" Then
+                    My.Computer.FileSystem.CopyFile(SelectedFile, EasybackupDll.PATH_KEY_P, True)
                     TX_ERRORE.Text = "Chiave Importata correttamente"
                 Else
                     TX_ERRORE.Text = "Seleziona un percorso "
@@ -183,15 +183,15 @@ Public Class Form2
             TX_ERRORE.Text = ""
 
             If Me.SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim SelectedFolder As String = SaveFileDialog1.FileName
-                If SelectedFolder <> "" Then
+                Dim SelectedFile As String = SaveFileDialog1.FileName
+                If SelectedFile <> "" Then
                     If System.IO.File.Exists(EasybackupDll.PATH_KEY_P) Then
                         ' Strips an extension only when the dot comes after the last backslash.
                         ' "C:\x\k.txt" becomes "C:\x\k.key", while "C:\a.b\k" keeps its full name.
-                        If SelectedFolder.LastIndexOf(".") > SelectedFolder.LastIndexOf("\") Then
-                            SelectedFolder = SelectedFolder.Substring(0, SelectedFolder.LastIndexOf("."))
+                        If SelectedFile.LastIndexOf(".") > SelectedFile.LastIndexOf("\") Then
+                            SelectedFile = SelectedFile.Substring(0, SelectedFile.LastIndexOf("."))
                         End If
-                        My.Computer.FileSystem.CopyFile(EasybackupDll.PATH_KEY_P, SelectedFolder + ".key", True)
+                        My.Computer.FileSystem.CopyFile(EasybackupDll.PATH_KEY_P, SelectedFile + ".key", True)
                         TX_ERRORE.Text = "Chiave Esportata correttamente"
                     Else
                         TX_ERRORE.Text = "Chiave inesistente"
