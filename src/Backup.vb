@@ -66,8 +66,8 @@ Public Class Backup
 
                 ' The job name is the task name plus ".job". Saving the same name twice is
                 ' reported through the Catch below.
-                Dim task_erg = tasks.Add(task_easyback.name & ".job", "EASYBACKUP")
-                With task_erg
+                Dim task_schedulato = tasks.Add(task_easyback.name & ".job", "EASYBACKUP")
+                With task_schedulato
                     .ApplicationName = EasybackupDll.PATH_EASYTASK
                     .CommandLine = task_easyback.To_cmd()
 
@@ -76,7 +76,7 @@ Public Class Backup
                     ' notebook is the source, no scan runs and info keeps whatever it held before.
                     .Comment = info.total_size
 
-                    Dim tr_task = task_erg.Triggers.Add()
+                    Dim tr_task = task_schedulato.Triggers.Add()
                     tr_task.TriggerType = task_easyback.tipo
                     tr_task.BeginDay = task_easyback.data
                     tr_task.StartTime = task_easyback.ora
@@ -169,7 +169,7 @@ Public Class Backup
 
                     tr_task.Flags = task_easyback.flag
                 End With
-                task_erg.Flags = Task.TaskFlags.Interactive
+                task_schedulato.Flags = Task.TaskFlags.Interactive
                 Dim psw As String
 
                 Dim user_name = GetUserName()
@@ -186,8 +186,8 @@ Public Class Backup
                     psw = ENCRYPT.Impostazioni.ADMIN_PASSWORD
                 End If
 
-                task_erg.SetAccountInfo(user_name, psw)
-                task_erg.Save()
+                task_schedulato.SetAccountInfo(user_name, psw)
+                task_schedulato.Save()
                 Me.Close()
             Else
                 TX_ERRORE.Text = task_easyback.errore
@@ -217,8 +217,8 @@ Public Class Backup
     ''' </summary>
     Public Function GetUserName() As String
 
-        Const current_states As String = "Win32_Process"
-        Dim query As New SelectQuery(current_states)
+        Const classe_wmi As String = "Win32_Process"
+        Dim query As New SelectQuery(classe_wmi)
         Dim search As New ManagementObjectSearcher(query)
 
         For Each mo As ManagementObject In (search.Get())
@@ -460,7 +460,7 @@ Public Class Backup
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CH_DEFAULT.CheckedChanged
+    Private Sub CH_DEFAULT_CheckedChanged(sender As Object, e As EventArgs) Handles CH_DEFAULT.CheckedChanged
         Try
             If CH_DEFAULT.Checked Then
                 TX_BACKUP.Text = "EASYBACKUP"

@@ -214,7 +214,7 @@ Public Class Form_default
             LOG(ex, True, True)
         End Try
     End Sub
-    Private Sub NotifyIcon1_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles NI_TRY.MouseDoubleClick
+    Private Sub NI_TRY_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles NI_TRY.MouseDoubleClick
         Try
             Me.Visible = True
         Catch ex As Exception
@@ -638,8 +638,8 @@ err:
                                 Dim unm As DEV_BROADCAST_VOLUME = CType(Marshal.PtrToStructure(m.LParam, GetType(DEV_BROADCAST_VOLUME)), DEV_BROADCAST_VOLUME)
                                 If unm.DeviceType <> DBT_DEVTYP_VOLUME Then Exit Select
                                 Dim lista As List(Of String) = GetDriveLettersFromUnitMask(unm.Unitmask)
-                                For Each unz As String In lista
-                                    Select Case unz
+                                For Each unita As String In lista
+                                    Select Case unita
                                         Case ENCRYPT.Partizione_Lavoro.Unita
                                             ENCRYPT.Partizione_Lavoro.Smonta(True)
                                         Case ENCRYPT.Partizione_Configurazione.Unita
@@ -788,25 +788,25 @@ err:
     Private Sub BGW_UDP_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BGW_UDP.DoWork
         Dim data() As Byte
         Try
-            Dim updClient As New UdpClient()
-            updClient.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
-            updClient.Client.Bind(New System.Net.IPEndPoint(System.Net.IPAddress.Any, LISTENPORT))
-            updClient.Client.ReceiveTimeout = 1000
+            Dim udpClient As New UdpClient()
+            udpClient.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
+            udpClient.Client.Bind(New System.Net.IPEndPoint(System.Net.IPAddress.Any, LISTENPORT))
+            udpClient.Client.ReceiveTimeout = 1000
             Do
-                Dim mess, comm, soft As String
+                Dim mess, comm, password As String
                 Dim arr() As String
                 Try
                     If sender.CancellationPending Then Exit Do
                     Dim ip As New System.Net.IPEndPoint(System.Net.IPAddress.Any, 0)
-                    data = updClient.Receive(ip)
+                    data = udpClient.Receive(ip)
                     Dim ricevuto As String = System.Text.Encoding.ASCII.GetString(data)
                     If ricevuto.Contains("/") Then
                         arr = ricevuto.Split("/")
                         mess = arr(0)
                         comm = arr(1)
-                        soft = ""
+                        password = ""
                         If arr.Length > 2 Then
-                            soft = arr(2)
+                            password = arr(2)
                         End If
                         Select Case comm.ToUpper
                             Case "CHIUDI"
@@ -852,7 +852,7 @@ err:
                                     GoTo en
                                 End If
                             Case "EASYBACKUP"
-                                If soft.ToLower = ENCRYPT.Impostazioni.PWD_CONFIGURAZIONE.ToLower Then
+                                If password.ToLower = ENCRYPT.Impostazioni.PWD_CONFIGURAZIONE.ToLower Then
                                     ENCRYPT.Impostazioni.PROCEDURA = True
                                     ENCRYPT.Impostazioni.SAVE()
                                     Broadcast("ok")
@@ -876,25 +876,25 @@ en:
             Loop Until CHIUDI
 
             Try
-                updClient.Client.Disconnect(False)
+                udpClient.Client.Disconnect(False)
             Catch ex As Exception
             End Try
             Try
-                updClient.Client.Shutdown(SocketShutdown.Both)
+                udpClient.Client.Shutdown(SocketShutdown.Both)
             Catch ex As Exception
             End Try
             Try
-                updClient.Client.Close()
+                udpClient.Client.Close()
             Catch ex As Exception
             End Try
 
             Try
-                updClient.Client.Dispose()
+                udpClient.Client.Dispose()
             Catch ex As Exception
             End Try
             Try
 
-                updClient.Close()
+                udpClient.Close()
             Catch ex As Exception
 
             End Try
@@ -1066,15 +1066,15 @@ en:
             'MONTO UNITA CONFIGURAZIONE
             If ENCRYPT.Partizione_Configurazione.Monta("") Then
                 'COPIO DATI PER ROBOCOPY
-                Dim backaup As New BackupCLASS
+                Dim backup As New BackupCLASS
                 Dim cf As New wizardclass
                 cf.LOAD_CONFIGURAZIONE()
-                If cf.Sorgente_Dati <> "" Then backaup.PATH_SORGENTE.Add(cf.Sorgente_Dati)
-                If cf.Sorgente_User <> "" Then backaup.PATH_SORGENTE.Add(cf.Sorgente_User)
-                backaup.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Configurazione.unitaSTR & cf.Destino_Path)
-                backaup.ARGS = "/e /w:0 /r:0 /COPYALL /NFL /NDL /XA:SH /fft /XJ  "
-                backaup.NOME = "WINDAT"
-                Dim list As List(Of BACKUP_) = backaup.GET_BACKUP
+                If cf.Sorgente_Dati <> "" Then backup.PATH_SORGENTE.Add(cf.Sorgente_Dati)
+                If cf.Sorgente_User <> "" Then backup.PATH_SORGENTE.Add(cf.Sorgente_User)
+                backup.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Configurazione.unitaSTR & cf.Destino_Path)
+                backup.ARGS = "/e /w:0 /r:0 /COPYALL /NFL /NDL /XA:SH /fft /XJ  "
+                backup.NOME = "WINDAT"
+                Dim list As List(Of BACKUP_) = backup.GET_BACKUP
                 For Each bc As BACKUP_ In list
                     Try
                         RunROBOCOPY(bc.CMD)
@@ -1082,13 +1082,13 @@ en:
                         LOG(ex.Message, False, True)
                     End Try
                 Next
-                backaup = New BackupCLASS
-                If cf.Sorgente_Pixel <> "" Then backaup.PATH_SORGENTE.Add(cf.Sorgente_Pixel)
-                backaup.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Configurazione.unitaSTR)
-                backaup.ARGS = "/e /w:0 /r:0 /COPYALL /NFL /NDL /XA:SH /fft /XJ  "
-                backaup.NOME = "WINDAT"
+                backup = New BackupCLASS
+                If cf.Sorgente_Pixel <> "" Then backup.PATH_SORGENTE.Add(cf.Sorgente_Pixel)
+                backup.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Configurazione.unitaSTR)
+                backup.ARGS = "/e /w:0 /r:0 /COPYALL /NFL /NDL /XA:SH /fft /XJ  "
+                backup.NOME = "WINDAT"
                 list = New List(Of BACKUP_)
-                list = backaup.GET_BACKUP
+                list = backup.GET_BACKUP
                 For Each bc As BACKUP_ In list
                     Try
                         RunROBOCOPY(bc.CMD)
@@ -1134,12 +1134,12 @@ en:
             Dim sorgente As String = ENCRYPT.Partizione_Configurazione.unitaSTR & cls.Destino_Path
             Dim destino As String = ENCRYPT.Partizione_Lavoro.unitaSTR
             If IO.Directory.Exists(sorgente) Then
-                Dim backaup As New BackupCLASS
-                backaup.PATH_SORGENTE.Add(sorgente)
-                backaup.DRIVE_DESTINO.Add(destino)
-                backaup.ARGS = "/e /w:0 /r:0 /COPYALL /NFL /NDL /XA:SH /fft /XJ  "
-                backaup.NOME = "WINDAT"
-                Dim list As List(Of BACKUP_) = backaup.GET_BACKUP
+                Dim backup As New BackupCLASS
+                backup.PATH_SORGENTE.Add(sorgente)
+                backup.DRIVE_DESTINO.Add(destino)
+                backup.ARGS = "/e /w:0 /r:0 /COPYALL /NFL /NDL /XA:SH /fft /XJ  "
+                backup.NOME = "WINDAT"
+                Dim list As List(Of BACKUP_) = backup.GET_BACKUP
                 For Each bc As BACKUP_ In list
                     Try
                         RunROBOCOPY(bc.CMD)
@@ -1152,12 +1152,12 @@ en:
             Dim sorgente_pix As String = ENCRYPT.Partizione_Configurazione.unitaSTR & ENCRYPT.Quaderno._PIXIMAGE
             Dim destino_pix As String = ENCRYPT.Partizione_Lavoro.unitaSTR
             If IO.Directory.Exists(sorgente_pix) Then
-                Dim backaup_Pix As New BackupCLASS
-                backaup_Pix.PATH_SORGENTE.Add(sorgente_pix)
-                backaup_Pix.DRIVE_DESTINO.Add(destino_pix)
-                backaup_Pix.ARGS = "/e /w:0 /r:0 /COPYALL /NFL /NDL /XA:SH /fft /XJ  "
-                backaup_Pix.NOME = "PIXEL"
-                Dim list_Pix As List(Of BACKUP_) = backaup_Pix.GET_BACKUP
+                Dim backup_Pix As New BackupCLASS
+                backup_Pix.PATH_SORGENTE.Add(sorgente_pix)
+                backup_Pix.DRIVE_DESTINO.Add(destino_pix)
+                backup_Pix.ARGS = "/e /w:0 /r:0 /COPYALL /NFL /NDL /XA:SH /fft /XJ  "
+                backup_Pix.NOME = "PIXEL"
+                Dim list_Pix As List(Of BACKUP_) = backup_Pix.GET_BACKUP
                 For Each bc As BACKUP_ In list_Pix
                     Try
                         RunROBOCOPY(bc.CMD)
@@ -1415,7 +1415,7 @@ en:
 
         End Try
     End Sub
-    Private Sub PB_REMOVIBILE_Click(sender As Object, e As EventArgs) Handles PB_REMOVIBILE.DoubleClick
+    Private Sub PB_REMOVIBILE_DoubleClick(sender As Object, e As EventArgs) Handles PB_REMOVIBILE.DoubleClick
         Try
             If ENCRYPT.Partizione_Portable.Montata Then
                 System.Diagnostics.Process.Start(ENCRYPT.Partizione_Portable.unitaSTR)
@@ -1436,7 +1436,7 @@ en:
         End Try
     End Sub
 
-    Private Sub PB_BACKUP_Click(sender As Object, e As EventArgs) Handles PB_BACKUP.DoubleClick
+    Private Sub PB_BACKUP_DoubleClick(sender As Object, e As EventArgs) Handles PB_BACKUP.DoubleClick
         Try
 
             If ENCRYPT.Partizione_Lavoro.Unita <> "" Then

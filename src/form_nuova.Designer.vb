@@ -30,7 +30,7 @@ Partial Class form_nuova
         Me.BTN_CAMBIA = New System.Windows.Forms.Button()
         Me.BTN_ANNULLA = New System.Windows.Forms.Button()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
-        Me.LB_ERRRE = New System.Windows.Forms.Label()
+        Me.LB_ERRORE = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
@@ -113,7 +113,7 @@ Partial Class form_nuova
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.LB_ERRRE)
+        Me.GroupBox2.Controls.Add(Me.LB_ERRORE)
         Me.GroupBox2.Controls.Add(Me.TX_PASSWORD2)
         Me.GroupBox2.Controls.Add(Me.Label3)
         Me.GroupBox2.Controls.Add(Me.TX_PASSWORD)
@@ -128,16 +128,16 @@ Partial Class form_nuova
         Me.GroupBox2.TabIndex = 1
         Me.GroupBox2.TabStop = False
         '
-        'LB_ERRRE
+        'LB_ERRORE
         '
-        Me.LB_ERRRE.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.LB_ERRRE.ForeColor = System.Drawing.Color.Red
-        Me.LB_ERRRE.Location = New System.Drawing.Point(30, 145)
-        Me.LB_ERRRE.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.LB_ERRRE.Name = "LB_ERRRE"
-        Me.LB_ERRRE.Size = New System.Drawing.Size(286, 23)
-        Me.LB_ERRRE.TabIndex = 6
-        Me.LB_ERRRE.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LB_ERRORE.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.LB_ERRORE.ForeColor = System.Drawing.Color.Red
+        Me.LB_ERRORE.Location = New System.Drawing.Point(30, 145)
+        Me.LB_ERRORE.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.LB_ERRORE.Name = "LB_ERRORE"
+        Me.LB_ERRORE.Size = New System.Drawing.Size(286, 23)
+        Me.LB_ERRORE.TabIndex = 6
+        Me.LB_ERRORE.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label3
         '
@@ -207,7 +207,7 @@ Partial Class form_nuova
     Friend WithEvents TX_PASSWORD As System.Windows.Forms.TextBox
     Friend WithEvents BTN_ANNULLA As System.Windows.Forms.Button
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents LB_ERRRE As System.Windows.Forms.Label
+    Friend WithEvents LB_ERRORE As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox

@@ -31,7 +31,7 @@ Public Class form_nuova
             Dim tx2 As String = TX_PASSWORD2.Text.Trim
 
             If tx1 = "" Then
-                LB_ERRRE.Text = "Inserisci una password"
+                LB_ERRORE.Text = "Inserisci una password"
                 ' Every failure clears both boxes, so the user has to type the password and its
                 ' confirmation again.
                 TX_PASSWORD.Text = ""
@@ -39,7 +39,7 @@ Public Class form_nuova
                 Exit Sub
             End If
             If tx1 <> tx2 Then
-                LB_ERRRE.Text = "Conferma password errata"
+                LB_ERRORE.Text = "Conferma password errata"
                 TX_PASSWORD.Text = ""
                 TX_PASSWORD2.Text = ""
                 Exit Sub
@@ -48,18 +48,18 @@ Public Class form_nuova
             ' cannot repeat either one. tx1 is never empty here.
             Select Case tx1
                 Case encrypt.impostazioni.PWD_BACKUP
-                    LB_ERRRE.Text = "Password già utilizata"
+                    LB_ERRORE.Text = "Password già utilizata"
                     TX_PASSWORD.Text = ""
                     TX_PASSWORD2.Text = ""
                     Exit Sub
                 Case encrypt.impostazioni.PWD_CONFIGURAZIONE
-                    LB_ERRRE.Text = "Password già utilizata"
+                    LB_ERRORE.Text = "Password già utilizata"
                     TX_PASSWORD.Text = ""
                     TX_PASSWORD2.Text = ""
                     Exit Sub
             End Select
             If encrypt.gestione_password = False Then
-                LB_ERRRE.Text = "Password errata"
+                LB_ERRORE.Text = "Password errata"
                 TX_PASSWORD.Text = ""
                 TX_PASSWORD2.Text = ""
                 Exit Sub
@@ -81,7 +81,7 @@ Public Class form_nuova
                 Exit Sub
             End If
         Catch ex As Exception
-            LB_ERRRE.Text = ex.Message
+            LB_ERRORE.Text = ex.Message
             TX_PASSWORD.Text = ""
             TX_PASSWORD2.Text = ""
         End Try
@@ -98,7 +98,7 @@ Public Class form_nuova
                 Me.Close()
             End If
         Catch ex As Exception
-            LB_ERRRE.Text = ex.Message
+            LB_ERRORE.Text = ex.Message
         End Try
     End Sub
 

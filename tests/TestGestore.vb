@@ -197,7 +197,7 @@ Public Class TestGestore
                         fn.TX_PASSWORD.Text = a
                         fn.TX_PASSWORD2.Text = b
                         CTRL(Of Button)(fn, "BTN_CAMBIA").PerformClick()
-                        Return fn.LB_ERRRE.Text
+                        Return fn.LB_ERRORE.Text
                     End Function
         Assert.Equal("Inserisci una password", prova("  ", "  "))
         Assert.Equal("Conferma password errata", prova("a", "b"))
