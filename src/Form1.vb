@@ -439,7 +439,7 @@ Public Class Form1
                 If status.Status Then
                     LB_DRIVE2.Text = "Unità : " & status.Unita & vbCrLf & status.Capacity
                     PB_LED2.Image = My.Resources.check
-                    If status.Tipo.ToLower = "Removable".ToLower Then
+                    If status.Tipo.ToLower = "removable" Then
                         PB_DRIVE2.Image = My.Resources.usb
                     Else
                         PB_DRIVE2.Image = My.Resources.hd
@@ -450,7 +450,7 @@ Public Class Form1
                     If status.Label = "EASYBACKUP" Then
                         LB_DRIVE2.Text = "Unità : " & status.Unita & vbCrLf & status.Capacity
                         PB_LED2.Image = My.Resources.check
-                        If status.Tipo.ToLower = "Removable".ToLower Then
+                        If status.Tipo.ToLower = "removable" Then
                             PB_DRIVE2.Image = My.Resources.usb
                         Else
                             PB_DRIVE2.Image = My.Resources.hd
@@ -1130,7 +1130,7 @@ Public Class Form1
     ''' </summary>
     Private Sub BGW_BACKUP_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles BGW_BACKUP.ProgressChanged
         Try
-            Dim RET As String = e.ProgressPercentage
+            Dim RET As Integer = e.ProgressPercentage
             If Not PROCEDURA_AVVIATA Then
                 Select Case RET
                     Case -2
@@ -1309,8 +1309,7 @@ Public Class Form1
 
             End If
             Dim TS As New TaskCollection
-            Dim s As String = "EASYBACKUP"
-            Dim T As Task = TS.Item(s)
+            Dim T As Task = TS.Item("EASYBACKUP")
             T.Run()
             Do
                 Application.DoEvents()

@@ -340,7 +340,7 @@ Public Class Form_default
             If ENCRYPT.Partizione_Lavoro.Unita <> "" Then
                 info = ENCRYPT.Partizione_Lavoro.status
                 LB_BACKUP.Text = "Unità : " & info.Unita.ToUpper & "   " & info.Capacity
-                If info.Tipo.ToLower = "Removable".ToLower Then
+                If info.Tipo.ToLower = "removable" Then
                     PB_BACKUP.Image = My.Resources.usb
                 Else
                     PB_BACKUP.Image = My.Resources.hd
@@ -353,7 +353,7 @@ Public Class Form_default
             If ENCRYPT.Partizione_Configurazione.Unita <> "" Then
                 info = ENCRYPT.Partizione_Configurazione.Info
                 LB_CONFIGURAZIONE.Text = "Unità : " & info.Unita.ToUpper & "   " & info.Capacity
-                If info.Tipo.ToLower = "Removable".ToLower Then
+                If info.Tipo.ToLower = "removable" Then
                     PB_CONFIGURAZIONE.Image = My.Resources.usb
                 Else
                     PB_CONFIGURAZIONE.Image = My.Resources.hd
@@ -366,7 +366,7 @@ Public Class Form_default
             If ENCRYPT.Partizione_Portable.Unita <> "" Then
                 info = ENCRYPT.Partizione_Portable.Info
                 LB_REMOVIBILE.Text = "Unità : " & info.Unita.ToUpper & "   " & info.Capacity
-                If info.Tipo.ToLower = "Removable".ToLower Then
+                If info.Tipo.ToLower = "removable" Then
                     PB_REMOVIBILE.Image = My.Resources.usb
                 Else
                     PB_REMOVIBILE.Image = My.Resources.hd

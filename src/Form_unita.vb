@@ -28,8 +28,7 @@ Public Class form_unita
                 parame(0) = tipo_disco
                 parame(1) = unita_quaderno
                 parame(2) = unita_easybackup
-                Dim lb As String = String.Format(lb_stringa, parame)
-                LB_INFO.Text = lb
+                LB_INFO.Text = String.Format(lb_stringa, parame)
             Else
                 LB_INFO.Text = messaggio
             End If

@@ -314,13 +314,11 @@ Partial Public Class form_wizard
             CB_BONIFICA_REMOVIBILE.SelectedIndex = 0
 
 
-            Dim DS_UNITA As DataSet
             Dim DT_BACKUP As DataTable
             Dim DT_CONFIGURAZIONE As DataTable
 
-            DS_UNITA = DataSet1
-            DT_BACKUP = DS_UNITA.Tables(0)
-            DT_CONFIGURAZIONE = DS_UNITA.Tables(1)
+            DT_BACKUP = DataSet1.Tables(0)
+            DT_CONFIGURAZIONE = DataSet1.Tables(1)
 
             Dim COUNT_DRIVE As Integer = DT_BACKUP.Rows.Count
 
@@ -379,11 +377,9 @@ Partial Public Class form_wizard
 
     Public Sub LOAD_REMOVIBILE_DEFAULT()
         Try
-            Dim DS_UNITA As DataSet
             Dim DT_REMOVIBILE As DataTable
 
-            DS_UNITA = DataSet1
-            DT_REMOVIBILE = DS_UNITA.Tables(2)
+            DT_REMOVIBILE = DataSet1.Tables(2)
             P_REMOVIBILE.Enabled = False
 
             Dim COUNT_DRIVE As Integer = DT_REMOVIBILE.Rows.Count

@@ -126,10 +126,10 @@ Partial Public Class form_wizard
             ' gives "E:\WINDAT\" and "E:\".
             If UNITA = "" Then Exit Sub
             UNITA = UNITA.Substring(0, 1).ToUpper
-            Me.GB_WINDAT_CONFIGURAZIONE_DESTINAZIONE.Text = UNITA.ToString & ":\WINDAT\"
-            Me.GB_WINDAT_CONFIGURAZIONE_PIXEL.Text = UNITA.ToString & ":\"
-            Me.GB_WINDENT_BACKUP_SORGENTE.Text = UNITA.ToString & ":\WINDAT\"
-            Me.GB_WINDENT_BACKUP_PIXEL.Text = UNITA.ToString & ":\"
+            Me.GB_WINDAT_CONFIGURAZIONE_DESTINAZIONE.Text = UNITA & ":\WINDAT\"
+            Me.GB_WINDAT_CONFIGURAZIONE_PIXEL.Text = UNITA & ":\"
+            Me.GB_WINDENT_BACKUP_SORGENTE.Text = UNITA & ":\WINDAT\"
+            Me.GB_WINDENT_BACKUP_PIXEL.Text = UNITA & ":\"
             ' The backup combo is prefilled only while the backup panel is active and table 1 has
             ' a row for the following letter. An empty result from NEXT_LETTER falls back to
             ' LOAD_DEFAULT.
@@ -148,8 +148,8 @@ Partial Public Class form_wizard
             ' its first character.
             Select Case Me.CB_UNITA_BACKUP.Text
                 Case Else
-                    Me.GB_WINDAT_BACKUP_DESTINAZIONE.Text = Me.CB_UNITA_BACKUP.Text.ToString & ":\WINDAT\"
-                    Me.GB_WINDAT_BACKUP_PIXEL.Text = Me.CB_UNITA_BACKUP.Text.ToString & ":\"
+                    Me.GB_WINDAT_BACKUP_DESTINAZIONE.Text = Me.CB_UNITA_BACKUP.Text & ":\WINDAT\"
+                    Me.GB_WINDAT_BACKUP_PIXEL.Text = Me.CB_UNITA_BACKUP.Text & ":\"
             End Select
         Catch ex As Exception
             LOG(ex)
