@@ -972,9 +972,9 @@ Public Class Form1
             Try
                 If sender.CancellationPending Then Exit Sub
                 If Directory.Exists(EasybackupDll.DIR_TAS) Then
-                    Dim ds() As String = Directory.GetFiles(EasybackupDll.DIR_TAS)
-                    If ds.Length > 0 Then
-                        Dim s As String = ds(0)
+                    Dim listfile() As String = Directory.GetFiles(EasybackupDll.DIR_TAS)
+                    If listfile.Length > 0 Then
+                        Dim s As String = listfile(0)
                         Dim TESTO As String = ""
                         Using r As New StreamReader(s)
                             TESTO = r.ReadToEnd

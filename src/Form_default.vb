@@ -1181,9 +1181,9 @@ en:
                 If Not ENCRYPT.Formatta_unita(unita) Then   'formattazione easybackup in stato criptato
                     LOG(ENCRYPT.ErroreDLL, True, True)
                 End If
-                Dim SORG As String = unita & ":\" & ENCRYPT.PATH_BAT
-                If Not System.IO.File.Exists(SORG) Then
-                    Using x As FileStream = File.Create(SORG)
+                Dim FILE_BAT As String = unita & ":\" & ENCRYPT.PATH_BAT
+                If Not System.IO.File.Exists(FILE_BAT) Then
+                    Using x As FileStream = File.Create(FILE_BAT)
                     End Using
                 End If
             End If
@@ -1251,17 +1251,17 @@ en:
     Public Function ADD_BACKUP(ByVal arg As EasyTask, ByVal lista As List(Of BackupCLASS)) As Boolean
         Try
             ERROREBK = ""
-            Dim RS As New BackupCLASS
+            Dim bk As New BackupCLASS
             If arg.path_destino = "EASYBACKUP" Then
-                RS.TIPO = True
+                bk.TIPO = True
                 If ENCRYPT.Partizione_Configurazione.Unita <> "" Then
                     If ENCRYPT.Partizione_Lavoro.Unita <> "" Then
                         If arg.path_sorgente = "QUADERNO" Then
-                            RS.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Configurazione.unitaSTR & "\" & "WINDAT")
-                            RS.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Lavoro.unitaSTR & "\" & "WINDAT")
+                            bk.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Configurazione.unitaSTR & "\" & "WINDAT")
+                            bk.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Lavoro.unitaSTR & "\" & "WINDAT")
                         Else
-                            RS.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Configurazione.unitaSTR)
-                            RS.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Lavoro.unitaSTR)
+                            bk.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Configurazione.unitaSTR)
+                            bk.DRIVE_DESTINO.Add(ENCRYPT.Partizione_Lavoro.unitaSTR)
                         End If
 
                     Else
@@ -1274,7 +1274,7 @@ en:
                 End If
             Else
                 If IO.Directory.Exists(arg.path_destino) Then
-                    RS.DRIVE_DESTINO.Add(arg.path_destino)
+                    bk.DRIVE_DESTINO.Add(arg.path_destino)
                 Else
                     ERROREBK = "Path destino non trovata"
                     Return False
@@ -1282,23 +1282,23 @@ en:
             End If
             If arg.path_sorgente = "QUADERNO" Then
                 If ENCRYPT.Quaderno.DATI <> "" And ENCRYPT.Quaderno.USER <> "" Then
-                    RS.PATH_SORGENTE.Add(ENCRYPT.Quaderno.DATI)
-                    RS.PATH_SORGENTE.Add(ENCRYPT.Quaderno.USER)
+                    bk.PATH_SORGENTE.Add(ENCRYPT.Quaderno.DATI)
+                    bk.PATH_SORGENTE.Add(ENCRYPT.Quaderno.USER)
                 Else
                     ERROREBK = "Sorgenti quaderno non trovate"
                     Return False
                 End If
             Else
                 If IO.Directory.Exists(arg.path_sorgente) Then
-                    RS.PATH_SORGENTE.Add(arg.path_sorgente)
+                    bk.PATH_SORGENTE.Add(arg.path_sorgente)
                 Else
                     ERROREBK = "path sorgente non trovata"
                     Return False
                 End If
             End If
-            RS.ARGS = arg.args
-            RS.NOME = arg.name
-            lista.Add(RS)
+            bk.ARGS = arg.args
+            bk.NOME = arg.name
+            lista.Add(bk)
             Return True
         Catch ex As Exception
             LOG(ex.Message, True, True)

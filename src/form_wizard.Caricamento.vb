@@ -266,8 +266,8 @@ Partial Public Class form_wizard
     Private Sub BGW_FINESTRE_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BGW_FINESTRE.DoWork
         Try
             Dim WM_CLOSE As UInteger = &H10
-            Dim VAL As Integer
-            VAL = 0
+            Dim handle As Integer
+            handle = 0
             Threading.Thread.Sleep(SLEEP_CRY)
             System.Windows.Forms.Application.DoEvents()
 
@@ -278,17 +278,17 @@ Partial Public Class form_wizard
                 ' Polls for a top-level window titled "Microsoft Windows" once per SLEEP_CRY
                 ' interval and asks it to close with WM_CLOSE. PostMessage does not wait for the
                 ' target window. The loop ends only on cancellation, which FormClosing requests.
-                VAL = FindWindowEx(0&, 0&, vbNullString, "Microsoft Windows")
+                handle = FindWindowEx(0&, 0&, vbNullString, "Microsoft Windows")
 
                 Threading.Thread.Sleep(SLEEP_CRY)
                 System.Windows.Forms.Application.DoEvents()
-                If VAL > 0 Then
+                If handle > 0 Then
                     ' Checked again after the sleep, so no close is posted once cancellation has
                     ' been requested.
                     If sender.CancellationPending Then
                         Exit Do
                     End If
-                    PostMessage(VAL, WM_CLOSE, 0&, 0&)
+                    PostMessage(handle, WM_CLOSE, 0&, 0&)
                     System.Windows.Forms.Application.DoEvents()
                 End If
             Loop
