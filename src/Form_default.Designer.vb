@@ -24,7 +24,7 @@ Partial Class Form_default
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form_default))
-        Me.NI_TRY = New System.Windows.Forms.NotifyIcon(Me.components)
+        Me.NI_TRAY = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.AGGIORNAToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CHIUDIToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -53,12 +53,12 @@ Partial Class Form_default
         CType(Me.PB_REMOVIBILE, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'NI_TRY
+        'NI_TRAY
         '
-        Me.NI_TRY.ContextMenuStrip = Me.MenuStrip1
-        Me.NI_TRY.Icon = CType(resources.GetObject("NI_TRY.Icon"), System.Drawing.Icon)
-        Me.NI_TRY.Text = "EasyBackup"
-        Me.NI_TRY.Visible = True
+        Me.NI_TRAY.ContextMenuStrip = Me.MenuStrip1
+        Me.NI_TRAY.Icon = CType(resources.GetObject("NI_TRAY.Icon"), System.Drawing.Icon)
+        Me.NI_TRAY.Text = "EasyBackup"
+        Me.NI_TRAY.Visible = True
         '
         'MenuStrip1
         '
@@ -270,7 +270,7 @@ Partial Class Form_default
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents NI_TRY As System.Windows.Forms.NotifyIcon
+    Friend WithEvents NI_TRAY As System.Windows.Forms.NotifyIcon
     Friend WithEvents MenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents AGGIORNAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CHIUDIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -214,7 +214,7 @@ Public Class Form_default
             LOG(ex, True, True)
         End Try
     End Sub
-    Private Sub NI_TRY_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles NI_TRY.MouseDoubleClick
+    Private Sub NI_TRAY_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles NI_TRAY.MouseDoubleClick
         Try
             Me.Visible = True
         Catch ex As Exception
@@ -376,9 +376,9 @@ Public Class Form_default
                 LB_REMOVIBILE.Text = "Off line"
             End If
             If RES Then
-                NI_TRY.Icon = My.Resources.tray_verde
+                NI_TRAY.Icon = My.Resources.tray_verde
             Else
-                NI_TRY.Icon = My.Resources.tray_rosso
+                NI_TRAY.Icon = My.Resources.tray_rosso
             End If
         Catch ex As Exception
 

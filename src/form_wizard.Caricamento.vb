@@ -308,7 +308,7 @@ Partial Public Class form_wizard
             RB_CONFIGURAZIONE_MANUALE.Checked = True
             CH_BACKUP_CRIPTA.Checked = True
             CH_BACKUP_PASSWORD.Checked = True
-            CB_BONIFIA_CONFIGURAZIONE.SelectedIndex = 0
+            CB_BONIFICA_CONFIGURAZIONE.SelectedIndex = 0
             CB_BONIFICA_BACKUP.SelectedIndex = 0
 
             CB_BONIFICA_REMOVIBILE.SelectedIndex = 0
@@ -485,7 +485,7 @@ Partial Public Class form_wizard
             LOAD_QUADERNO_DEFAULT()
             If CONFIGURAZIONE_WIZARD.LOAD_CONFIGURAZIONE() Then
                 CB_UNITA_CONFIGURAZIONE.Text = CONFIGURAZIONE_WIZARD.Unita.ToUpper
-                CB_BONIFIA_CONFIGURAZIONE.Text = CONFIGURAZIONE_WIZARD.Bonifica
+                CB_BONIFICA_CONFIGURAZIONE.Text = CONFIGURAZIONE_WIZARD.Bonifica
                 RB_CONFIGURAZIONE_MANUALE.Checked = CONFIGURAZIONE_WIZARD.Manuale
 
                 If Not CONFIGURAZIONE_WIZARD.Sorgente_User = "" Then

@@ -28,7 +28,7 @@ Partial Class form_wizard
     Friend WithEvents P_CONFIGURAZIONE_OPZIONI As System.Windows.Forms.Panel
     Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
     Friend WithEvents Label17 As System.Windows.Forms.Label
-    Friend WithEvents CB_BONIFIA_CONFIGURAZIONE As System.Windows.Forms.ComboBox
+    Friend WithEvents CB_BONIFICA_CONFIGURAZIONE As System.Windows.Forms.ComboBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents CB_UNITA_CONFIGURAZIONE As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label

@@ -30,7 +30,7 @@ Partial Class form_wizard
         Me.Label4 = New System.Windows.Forms.Label
         Me.P_CONFIGURAZIONE_UNITA = New System.Windows.Forms.Panel
         Me.GroupBox10 = New System.Windows.Forms.GroupBox
-        Me.CB_BONIFIA_CONFIGURAZIONE = New System.Windows.Forms.ComboBox
+        Me.CB_BONIFICA_CONFIGURAZIONE = New System.Windows.Forms.ComboBox
         Me.Label3 = New System.Windows.Forms.Label
         Me.CB_UNITA_CONFIGURAZIONE = New System.Windows.Forms.ComboBox
         Me.DataSet1 = New System.Data.DataSet
@@ -450,7 +450,7 @@ Partial Class form_wizard
         'GroupBox10
         '
         Me.GroupBox10.BackColor = System.Drawing.Color.Transparent
-        Me.GroupBox10.Controls.Add(Me.CB_BONIFIA_CONFIGURAZIONE)
+        Me.GroupBox10.Controls.Add(Me.CB_BONIFICA_CONFIGURAZIONE)
         Me.GroupBox10.Controls.Add(Me.Label3)
         Me.GroupBox10.Controls.Add(Me.CB_UNITA_CONFIGURAZIONE)
         Me.GroupBox10.Dock = System.Windows.Forms.DockStyle.Fill
@@ -461,16 +461,16 @@ Partial Class form_wizard
         Me.GroupBox10.TabIndex = 8
         Me.GroupBox10.TabStop = False
         '
-        'CB_BONIFIA_CONFIGURAZIONE
+        'CB_BONIFICA_CONFIGURAZIONE
         '
-        Me.CB_BONIFIA_CONFIGURAZIONE.Dock = System.Windows.Forms.DockStyle.Top
-        Me.CB_BONIFIA_CONFIGURAZIONE.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.CB_BONIFIA_CONFIGURAZIONE.FormattingEnabled = True
-        Me.CB_BONIFIA_CONFIGURAZIONE.Items.AddRange(New Object() {"nussuna", "completa"})
-        Me.CB_BONIFIA_CONFIGURAZIONE.Location = New System.Drawing.Point(12, 67)
-        Me.CB_BONIFIA_CONFIGURAZIONE.Name = "CB_BONIFIA_CONFIGURAZIONE"
-        Me.CB_BONIFIA_CONFIGURAZIONE.Size = New System.Drawing.Size(128, 21)
-        Me.CB_BONIFIA_CONFIGURAZIONE.TabIndex = 6
+        Me.CB_BONIFICA_CONFIGURAZIONE.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CB_BONIFICA_CONFIGURAZIONE.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CB_BONIFICA_CONFIGURAZIONE.FormattingEnabled = True
+        Me.CB_BONIFICA_CONFIGURAZIONE.Items.AddRange(New Object() {"nussuna", "completa"})
+        Me.CB_BONIFICA_CONFIGURAZIONE.Location = New System.Drawing.Point(12, 67)
+        Me.CB_BONIFICA_CONFIGURAZIONE.Name = "CB_BONIFICA_CONFIGURAZIONE"
+        Me.CB_BONIFICA_CONFIGURAZIONE.Size = New System.Drawing.Size(128, 21)
+        Me.CB_BONIFICA_CONFIGURAZIONE.TabIndex = 6
         '
         'Label3
         '

@@ -279,7 +279,7 @@ Partial Public Class form_wizard
         Try
             CLS.Tipo = "C"
             CLS.Unita = Me.CB_UNITA_CONFIGURAZIONE.Text.Trim.Substring(0, 1).ToLower
-            CLS.Bonifica = Me.CB_BONIFIA_CONFIGURAZIONE.Text.Trim.ToLower
+            CLS.Bonifica = Me.CB_BONIFICA_CONFIGURAZIONE.Text.Trim.ToLower
 
             CLS.Sorgente_Path = Quaderno._WINDENT
             If Me.CH_CONFIGURAZIONE_SORGENTE_USER.Checked Then CLS.Sorgente_User = Quaderno.USER

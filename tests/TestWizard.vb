@@ -94,7 +94,7 @@ Public Class TestWizard
         Dim w As form_wizard = APRI()
         UNITA(w, "D", "E")
         w.LOAD_DEFAULT()
-        w.CB_BONIFIA_CONFIGURAZIONE.SelectedIndex = 0
+        w.CB_BONIFICA_CONFIGURAZIONE.SelectedIndex = 0
         w.CB_BONIFICA_BACKUP.SelectedIndex = 0
         w.CH_NUOVOHD.Checked = True
         w.BTN_ESEGUI.PerformClick()
